@@ -1,0 +1,3 @@
+Partial Friend Class Form1
+
+End Class

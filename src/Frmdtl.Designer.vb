@@ -1,0 +1,60 @@
+Partial Class Frmdtl
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ButIdoXP As System.Windows.Forms.Button
+    Friend WithEvents ButIdoXM As System.Windows.Forms.Button
+    Friend WithEvents ButIdoYP As System.Windows.Forms.Button
+    Friend WithEvents ButIdoYM As System.Windows.Forms.Button
+    Friend WithEvents TextScalX As System.Windows.Forms.TextBox
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents TextPosX As System.Windows.Forms.TextBox
+    Friend WithEvents TextPosY As System.Windows.Forms.TextBox
+    Friend WithEvents TextScalY As System.Windows.Forms.TextBox
+    Friend WithEvents ButSetRM As System.Windows.Forms.Button
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents TextsetL As System.Windows.Forms.TextBox
+    Friend WithEvents ButSetRP As System.Windows.Forms.Button
+    Friend WithEvents TextSetR As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents ButSetLP As System.Windows.Forms.Button
+    Friend WithEvents ButSetLM As System.Windows.Forms.Button
+    Friend WithEvents TextID As System.Windows.Forms.TextBox
+    Friend WithEvents TextNoA As System.Windows.Forms.TextBox
+    Friend WithEvents ChkKakusyuku As System.Windows.Forms.CheckBox
+    Friend WithEvents ButJpg As System.Windows.Forms.Button
+    Friend WithEvents ButHann As System.Windows.Forms.Button
+    Friend WithEvents ButMenCopy As System.Windows.Forms.Button
+    Friend WithEvents ButRetuCopy As System.Windows.Forms.Button
+    Friend WithEvents ButCellCopy As System.Windows.Forms.Button
+    Friend WithEvents ButSave As System.Windows.Forms.Button
+    Friend WithEvents ButMenIns As System.Windows.Forms.Button
+    Friend WithEvents ButMenDel As System.Windows.Forms.Button
+    Friend WithEvents ButRetuIns As System.Windows.Forms.Button
+    Friend WithEvents ButRetuDel As System.Windows.Forms.Button
+    Friend WithEvents ButLoad As System.Windows.Forms.Button
+    Friend WithEvents ButTateFo As System.Windows.Forms.Button
+    Friend WithEvents BuYokoFo As System.Windows.Forms.Button
+    Friend WithEvents ButGawaFo As System.Windows.Forms.Button
+    Friend WithEvents ButUeFo As System.Windows.Forms.Button
+    Friend WithEvents ButHiroi As System.Windows.Forms.Button
+    Friend WithEvents ButToroku As System.Windows.Forms.Button
+    Friend WithEvents FBrowser1 As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents ChkDEB As System.Windows.Forms.CheckBox
+    Friend WithEvents Labcontext As System.Windows.Forms.Label
+    Friend WithEvents OpenDlog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents SaveDlog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents TextTYR As System.Windows.Forms.TextBox
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents RadAida As System.Windows.Forms.RadioButton
+    Friend WithEvents TextMX As System.Windows.Forms.TextBox
+    Friend WithEvents TextMY As System.Windows.Forms.TextBox
+    Friend WithEvents Textnarabi As System.Windows.Forms.TextBox
+    Friend WithEvents ButCut As System.Windows.Forms.Button
+    Friend WithEvents Butmae As System.Windows.Forms.Button
+    Friend WithEvents ButOku As System.Windows.Forms.Button
+    Friend WithEvents TextMen As System.Windows.Forms.TextBox
+    Friend WithEvents TextRetu As System.Windows.Forms.TextBox
+    Friend WithEvents ButMae2 As System.Windows.Forms.Button
+
+End Class
