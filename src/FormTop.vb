@@ -86,6 +86,10 @@ Public Class FormTop
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles ButClose.Click
         Me.Close()  'クリックボタンでメイン画面を閉じる
     End Sub
+    Private Sub FormTop_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        ' The editor is disposed here, on the UI thread, not later by the finalizer.
+        ftop.Dispose()
+    End Sub
     ''' <summary>
     ''' This is called with zentaiGL ByRef, so zentaiGL and chkdata are the same variable. Rejected
     ''' input resets the text box to "1" but leaves the previously stored size in place.

@@ -9,12 +9,12 @@ Public Class FrmMSG
 
   Private Sub FormMSG_Closed(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
     Dim starttime As Double
-    starttime = Timer
+    starttime = DateAndTime.Timer
     Me.labmsg.ReadOnly = True
     ' Busy-waits on the UI thread, so the window neither repaints nor responds until looptime
     ' seconds pass.
     Do
-    Loop Until Math.Abs(Timer - starttime) > looptime         '指定秒数まで待機する
+    Loop Until Math.Abs(DateAndTime.Timer - starttime) > looptime         '指定秒数まで待機する
   End Sub
   Private Sub FormMSG_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
     Me.TopMost = True

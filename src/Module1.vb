@@ -407,6 +407,7 @@ Module Module1
                 .Show()
                 .Refresh()
             End With
+            Application.DoEvents()
 
             fm.Close()
         End If
