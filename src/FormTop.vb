@@ -71,6 +71,7 @@ Public Class FormTop
         Else
             Call chkCellsu(zentaiGL)
         End If
+        If zentaiGL.jobOK = False Then Exit Sub
 
         ' These are stored before ShowDialog, so the values are already set while the editor is
         ' open.

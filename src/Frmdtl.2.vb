@@ -340,14 +340,14 @@ Partial Public Class Frmdtl
         If selectNumG = 0 Then Exit Sub
         '--------------------------------------------------
         If LinkG(selectNumG).tateyoko = 1 Then
-            ' End rows, number 1 and size plus 1, cannot be added or removed. The limit is the
+            ' End rows, number 1 and size minus 1, cannot be added or removed. The limit is the
             ' horizontal count when tateyoko is 1 and the vertical count otherwise.
-            If LinkG(selectNumG).retuBango = 1 Or LinkG(selectNumG).retuBango = zentaiGL.sizeYokosu + 1 Then
+            If LinkG(selectNumG).retuBango = 1 Or LinkG(selectNumG).retuBango = zentaiGL.sizeYokosu - 1 Then
                 subDelay(1.0F, 2, "端部は増減できません")
                 Exit Sub
             End If
         Else
-            If LinkG(selectNumG).retuBango = 1 Or LinkG(selectNumG).retuBango = zentaiGL.sizeTatesu + 1 Then
+            If LinkG(selectNumG).retuBango = 1 Or LinkG(selectNumG).retuBango = zentaiGL.sizeTatesu - 1 Then
                 subDelay(1.0F, 2, "端部は増減できません")
                 Exit Sub
             End If
@@ -378,12 +378,12 @@ Partial Public Class Frmdtl
             ' count. These counts bound the row and horizontal buttons.
             If sunpoTemp.tateyoko = 1 Then
                 If sunpoTemp.retuSu > 0 Then
-                    zentaiGL.sizeYokosu = sunpoTemp.retuSu
+                    zentaiGL.sizeYokosu = sunpoTemp.retuSu + 1
                     mapGL(0).ichiTateNum = sunpoTemp.retuSu
                 End If
             Else
                 If sunpoTemp.retuSu > 0 Then
-                    zentaiGL.sizeTatesu = sunpoTemp.retuSu
+                    zentaiGL.sizeTatesu = sunpoTemp.retuSu + 1
                     mapGL(0).ichiYokoNum = sunpoTemp.retuSu
                 End If
             End If
@@ -414,12 +414,12 @@ Partial Public Class Frmdtl
 		For Each sunpoTem As mapM In mapGL
 			If sunpoTem.tateyoko = 1 Then
 				If sunpoTem.retuSu > 0 Then
-					zentaiGL.sizeYokosu = sunpoTem.retuSu
+					zentaiGL.sizeYokosu = sunpoTem.retuSu + 1
 					mapGL(0).ichiTateNum = sunpoTem.retuSu
 				End If
 			Else
 				If sunpoTem.retuSu > 0 Then
-					zentaiGL.sizeTatesu = sunpoTem.retuSu
+					zentaiGL.sizeTatesu = sunpoTem.retuSu + 1
 					mapGL(0).ichiYokoNum = sunpoTem.retuSu
 				End If
 			End If
@@ -438,11 +438,10 @@ Partial Public Class Frmdtl
 		Dim ichiNayo As Integer  'ds
 		Dim lenG As Integer
 		If RadOne.Checked Then
-			' In one-cell mode every link from 1 on is scanned; in multi-cell mode only link 1 is
-			' looked at.
+			' In one-cell and multi-cell mode every link from 1 on is scanned.
 			lenG = LinkG.Length - 1
 		ElseIf radHukusu.Checked Then
-			lenG = 1
+			lenG = LinkG.Length - 1
 		Else
 			subDelay(1.0F, 1, "1セル、複数セルモードにしてください")
 			Exit Sub

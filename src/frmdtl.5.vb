@@ -107,8 +107,8 @@ Partial Public Class Frmdtl
                         ReDim mapped(i).retu(j).narabiIDVol2(mapped(i).retu(j).narabiSu - 1)
                         subi = 0
                         For k = 0 To mapOn(i).retu(j).narabiLength - 1
-                            If narabU <> k Then
-                                ' If narabU matches no index, nothing is skipped, and this bound
+                            If retuU <> k Then
+                                ' If retuU matches no index, nothing is skipped, and this bound
                                 ' drops the last cell instead of overrunning.
                                 If subi < mapped(i).retu(j).narabiIDA.Length Then
                                     mapped(i).retu(j).narabiIDA(subi) = mapOn(i).retu(j).narabiIDA(k)
@@ -460,9 +460,9 @@ Partial Public Class Frmdtl
                         ' Each panel overwrites the count that record 0 set for its direction, so
                         ' the last panel of each direction decides the count.
                         If .tateyoko = 1 Then
-                            zentaiGL.sizeYokosu = .retuSu
+                            zentaiGL.sizeYokosu = .retuSu + 1
                         Else
-                            zentaiGL.sizeTatesu = .retuSu
+                            zentaiGL.sizeTatesu = .retuSu + 1
                         End If
                         ' Slots 1 to retuSu are filled by the type 2 records that follow.
                         ReDim .retu(.retuSu)
@@ -509,6 +509,8 @@ Partial Public Class Frmdtl
         ' Trims to the panels actually read. With no type 1 record, mapNo stays -1 and mapO ends
         ' up empty.
         ReDim Preserve mapO(mapNo)
+        ' The first face says which way the design starts, as set1stMap gave it from 開始.
+        inttateStartG = 1 - mapO(1).tateyoko
         Return 1
     End Function
 

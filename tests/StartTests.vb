@@ -1,6 +1,7 @@
 Imports CallaRix
 
 Public Class StartTests
+    Inherits UiTest
 
     <Fact>
     Public Sub Start_ReadsTheShippedSettingsAndPriceFile()
@@ -13,7 +14,30 @@ Public Class StartTests
         Dim top As New FormTop
         top.Show()
         Assert.Equal(CDec(defsGL.tobiT), top.NuUpDT.Value)
-        top.Close()
+    End Sub
+
+    <Fact>
+    Public Sub TimedMessage_ShowsItsTextAndClosesByItself()
+        Dim seen As String = Nothing
+        Dim watching = True
+        Dim watcher As New Threading.Thread(
+            Sub()
+                While watching
+                    Try
+                        Dim m = Application.OpenForms.OfType(Of FrmMSG)().FirstOrDefault()
+                        If m IsNot Nothing Then seen = m.labmsg.Text
+                    Catch ex As InvalidOperationException
+                    End Try
+                End While
+            End Sub)
+        watcher.Start()
+        Dim clock = Stopwatch.StartNew()
+        subDelay(1, 2, "テスト")
+        watching = False
+        watcher.Join()
+        Assert.Equal("テスト", seen)
+        Assert.InRange(clock.Elapsed.TotalSeconds, 1, 5)
+        Assert.Empty(Application.OpenForms.OfType(Of FrmMSG)())
     End Sub
 
     ''' <summary>

@@ -10,6 +10,7 @@ Imports CallaRix
 Friend Module Ui
     Friend ReadOnly Src As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../src")) & "/"
     Friend ReadOnly Work As String = Path.Combine(Path.GetTempPath(), "callarix-tests") & "/"
+    Private Const Hidden = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
 
     ''' <summary>
     ''' Loads kude.def and the price file it names, as Sub Main does.
@@ -26,7 +27,7 @@ Friend Module Ui
 
     ''' <summary>
     ''' On each modal window that comes up, clicks the button with the next caption (or, in a file
-    ''' dialog, types the next path and presses its open or save button).
+    ''' dialog, types the next path, which holds a "/", and presses its open or save button).
     ''' </summary>
     Friend Sub Answer(ParamArray captions() As String)
         For Each c In captions
@@ -35,14 +36,23 @@ Friend Module Ui
         clicker.Start()
     End Sub
 
+    ''' <summary>
+    ''' How many of the given answers no window has taken yet.
+    ''' </summary>
+    Friend ReadOnly Property Unanswered As Integer
+        Get
+            Return answers.Count
+        End Get
+    End Property
+
     Private Sub clicker_Tick(sender As Object, e As EventArgs) Handles clicker.Tick
         If answers.Count = 0 Then clicker.Stop() : Return
         For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x.Visible).Reverse()
             Dim buttons = Controls(f).OfType(Of Button)().Where(Function(b) b.Visible).ToList()
             Dim path = answers.Peek()
             If path.Contains("/") Then
-                Dim box = Controls(f).OfType(Of ComboBox)().FirstOrDefault(Function(c) c.Visible AndAlso c.Enabled)
-                Dim go = buttons.FirstOrDefault(Function(b) b.Text.Contains("Save") OrElse b.Text.Contains("Open"))
+                Dim box = Controls(f).OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                Dim go = buttons.FirstOrDefault(Function(b) b.Text = "Save" OrElse b.Text = "Open")
                 If box Is Nothing OrElse go Is Nothing Then Continue For
                 box.Text = path
                 answers.Dequeue()
@@ -63,25 +73,30 @@ Friend Module Ui
     End Function
 
     ''' <summary>
-    ''' Shows a new main window, fills in the cell counts and presses 開始 (or another button of the
-    ''' main window), runs body in the editor that opens, then closes the editor.
+    ''' The button of a window with this caption.
     ''' </summary>
-    Friend Function InEditor(body As Action(Of Frmdtl), Optional yoko As String = "3", Optional tate As String = "4",
-                             Optional oku As String = "2", Optional yokoKara As Boolean = False,
+    Friend Function Button(f As Form, caption As String) As Button
+        Return Controls(f).OfType(Of Button)().First(Function(b) b.Text = caption)
+    End Function
+
+    ''' <summary>
+    ''' Shows a new main window, fills in the cell counts 3 / 4 / 2 (and what setup sets) and presses
+    ''' 開始 (or the button press picks), runs body in the editor that opens, then closes it.
+    ''' </summary>
+    Friend Function InEditor(body As Action(Of Frmdtl), Optional setup As Action(Of FormTop) = Nothing,
                              Optional press As Func(Of FormTop, Button) = Nothing) As FormTop
         LoadData()
         Dim top As New FormTop
         top.Show()
-        top.TextYokoSu.Text = yoko
-        top.TextTateSu.Text = tate
-        top.TextOkuSu.Text = oku
-        top.RadSyoko.Checked = yokoKara
+        top.TextYokoSu.Text = "3"
+        top.TextTateSu.Text = "4"
+        top.TextOkuSu.Text = "2"
+        If setup IsNot Nothing Then setup(top)
+        Dim ed = DirectCast(GetType(FormTop).GetField("ftop", Hidden).GetValue(top), Frmdtl)
         Dim err As ExceptionDispatchInfo = Nothing
         Dim opener As New Timer With {.Interval = 50}
         AddHandler opener.Tick,
             Sub()
-                Dim ed = Application.OpenForms.OfType(Of Frmdtl)().FirstOrDefault(Function(f) f.Visible)
-                If ed Is Nothing Then Return
                 opener.Stop()
                 Try
                     body(ed)
@@ -90,7 +105,8 @@ Friend Module Ui
                 End Try
                 ed.Close()
             End Sub
-        opener.Start()
+        ' Shown comes once the editor's Load, which may read a design, has finished.
+        AddHandler ed.Shown, Sub() opener.Start()
         If press Is Nothing Then top.ButStart.PerformClick() Else press(top).PerformClick()
         opener.Dispose()
         answers.Clear()
@@ -99,13 +115,26 @@ Friend Module Ui
     End Function
 
     ''' <summary>
+    ''' Presses a key in the editor (its KeyUp handler).
+    ''' </summary>
+    Friend Sub Key(ed As Frmdtl, k As Keys)
+        GetType(Frmdtl).GetMethod("Frmdtl_KeyUp", Hidden).Invoke(ed, {ed, New KeyEventArgs(k)})
+    End Sub
+
+    ''' <summary>
+    ''' Sends a left-button mouse event to one of the editor's drawing handlers.
+    ''' </summary>
+    Friend Sub Mouse(ed As Frmdtl, handler As String, x As Integer, y As Integer)
+        Dim e As New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)
+        GetType(Frmdtl).GetMethod(handler, Hidden).Invoke(ed, {ed.PictureBox1, e})
+    End Sub
+
+    ''' <summary>
     ''' Clicks, in the editor's drawing, the middle of the cell that LinkG(i) stands for.
     ''' </summary>
     Friend Sub Click(ed As Frmdtl, i As Integer)
-        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
-        Dim r = DirectCast(GetType(Frmdtl).GetField("kukeiDG", flags).GetValue(ed), Rectangle())(i)
-        Dim e As New MouseEventArgs(MouseButtons.Left, 1, r.X + r.Width \ 2, r.Y + r.Height \ 2, 0)
-        GetType(Frmdtl).GetMethod("PictureBox1_Click", flags).Invoke(ed, {ed.PictureBox1, e})
+        Dim r = DirectCast(GetType(Frmdtl).GetField("kukeiDG", Hidden).GetValue(ed), Rectangle())(i)
+        Mouse(ed, "PictureBox1_Click", r.X + r.Width \ 2, r.Y + r.Height \ 2)
     End Sub
 
     ''' <summary>
@@ -114,4 +143,24 @@ Friend Module Ui
     Friend Function Link(gamen As Integer, men As Integer, retu As Integer, cell As Integer) As Integer
         Return Array.FindIndex(LinkG, Function(l) l.GamenBetu = gamen AndAlso l.menBango = men AndAlso l.retuBango = retu AndAlso l.cellBango = cell)
     End Function
+
+    ''' <summary>
+    ''' The pattern of one row of the design, e.g. "122223".
+    ''' </summary>
+    Friend Function Row(men As Integer, retu As Integer) As String
+        Return New String(mapGL(men).retu(retu).narabiIDA)
+    End Function
 End Module
+
+''' <summary>
+''' Closes, after each test, the windows it left open, so that none is left to the finalizer.
+''' </summary>
+Public MustInherit Class UiTest
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f In Application.OpenForms.Cast(Of Form)().ToList()
+            f.Close()
+        Next
+    End Sub
+End Class
