@@ -39,8 +39,6 @@ Public Class FGrid
             Me.Text = "部材拾い"
             DataGrid1.BackgroundColor = Color.Pink
             Dim Tips As New ToolTip
-            Tips.AutoPopDelay = 0
-            Tips.AutomaticDelay = 0
             Tips.ShowAlways = True
             Panel1.Visible = False
             Panel2.Visible = True
@@ -83,14 +81,14 @@ Public Class FGrid
     End Sub
 
     ''' <summary>
-    ''' The bitmap is the size of the whole form, but only Panel2 is drawn into it, from the
-    ''' top-left corner.
+    ''' The bitmap is the size of the whole form, but only Panel2, as the screen shows it with its
+    ''' grid and figures, is copied into it, from the top-left corner.
     ''' </summary>
     Private Sub Butshot_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButShot.Click
         Dim kmen As Bitmap
         Dim fnn As String
         kmen = New Bitmap(Me.Width, Me.Height)
-        Panel2.DrawToBitmap(kmen, New Rectangle(0, 0, Me.Width, Me.Height))
+        Graphics.FromImage(kmen).CopyFromScreen(Panel2.PointToScreen(Point.Empty), Point.Empty, Panel2.Size)
 
         subDelay(1, 1, "画像を、jpg　で保存します。")
         With SaveDialog1
@@ -382,6 +380,7 @@ Public Class FGrid
             Dttt.Columns(0).DataType.ToString()
         Next
 
+        dgrid.DataSource = Nothing
         dgrid.DataSource = Dttt
         dgrid.RowHeadersWidth = 5
         dgrid.ReadOnly = True
@@ -449,6 +448,7 @@ Public Class FGrid
             Dttt.Columns(0).DataType.ToString()
         Next
 
+        dgrid.DataSource = Nothing
         dgrid.DataSource = Dttt
         dgrid.RowHeadersWidth = 5
         dgrid.ScrollBars = ScrollBars.Both
@@ -514,6 +514,7 @@ Public Class FGrid
             Dttt.Columns(0).DataType.ToString()
         Next
 
+        dgrid.DataSource = Nothing
         dgrid.DataSource = Dttt
 
         With dgrid.Columns(0)
@@ -576,6 +577,7 @@ Public Class FGrid
             Dttt.Columns.Add("P" & j.ToString.PadLeft(2, "0"), GetType(String))
             Dttt.Columns(0).DataType.ToString()
         Next
+        dgrid.DataSource = Nothing
         dgrid.DataSource = Dttt
         With dgrid.Columns(0)
             .HeaderText = "番号"
@@ -839,8 +841,13 @@ Public Class FGrid
     Private Sub ButPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButPreview.Click
         Select Case intMode
             Case 1
+                ' The preview puts its own controller on the document only over a plain one, and
+                ' leaves it there: it gets a plain one, and the earlier one comes back for 印刷.
+                Dim printer As Printing.PrintController = PrintDocument1.PrintController
+                PrintDocument1.PrintController = New Printing.StandardPrintController
                 PrintPreviewDialog1.Document = PrintDocument1
                 PrintPreviewDialog1.ShowDialog()
+                PrintDocument1.PrintController = printer
             Case 2
                 If MsgBox("キャンセルします", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                     Close()

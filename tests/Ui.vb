@@ -26,8 +26,9 @@ Friend Module Ui
     Private WithEvents clicker As New Timer With {.Interval = 50}
 
     ''' <summary>
-    ''' On each modal window that comes up, clicks the button with the next caption (or, in a file
-    ''' dialog, types the next path, which holds a "/", and presses its open or save button).
+    ''' On each modal window that comes up, clicks the button with the next caption, or closes the
+    ''' window with that title or type name (in a file dialog, types the next path, which holds a "/", and
+    ''' presses its open or save button).
     ''' </summary>
     Friend Sub Answer(ParamArray captions() As String)
         For Each c In captions
@@ -45,6 +46,9 @@ Friend Module Ui
         End Get
     End Property
 
+    Private fileDialog As Form
+    Private fileDialogSeen As Integer
+
     Private Sub clicker_Tick(sender As Object, e As EventArgs) Handles clicker.Tick
         If answers.Count = 0 Then clicker.Stop() : Return
         For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x.Visible).Reverse()
@@ -54,6 +58,10 @@ Friend Module Ui
                 Dim box = Controls(f).OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
                 Dim go = buttons.FirstOrDefault(Function(b) b.Text = "Save" OrElse b.Text = "Open")
                 If box Is Nothing OrElse go Is Nothing Then Continue For
+                ' Mono's file dialog deadlocks when it closes while it still draws the folder's
+                ' pictures, so it is given half a second first.
+                If f IsNot fileDialog Then fileDialog = f : fileDialogSeen = Environment.TickCount
+                If Environment.TickCount - fileDialogSeen < 500 Then Return
                 box.Text = path
                 answers.Dequeue()
                 go.PerformClick()
@@ -63,6 +71,10 @@ Friend Module Ui
             If hit IsNot Nothing Then
                 answers.Dequeue()
                 hit.PerformClick()
+                Return
+            ElseIf f.Text = path OrElse f.GetType().Name = path Then
+                answers.Dequeue()
+                f.Close()
                 Return
             End If
         Next
