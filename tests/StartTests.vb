@@ -68,4 +68,14 @@ Public Class StartTests
             Return output.Trim()
         End Using
     End Function
+
+    <Fact>
+    Public Sub Close_EndsTheMainWindowAndLeavesNoEditorToTheFinalizer()
+        Dim top = InEditor(Sub(opened)
+                           End Sub)
+        Dim ed = DirectCast(GetType(FormTop).GetField("ftop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(top), Frmdtl)
+        top.ButClose.PerformClick()
+        Assert.True(top.IsDisposed)
+        Assert.True(ed.IsDisposed)
+    End Sub
 End Class

@@ -27,8 +27,8 @@ Friend Module Ui
 
     ''' <summary>
     ''' On each modal window that comes up, clicks the button with the next caption, or closes the
-    ''' window with that title or type name (in a file dialog, types the next path, which holds a "/", and
-    ''' presses its open or save button).
+    ''' window with that title or type name (in a file dialog, types the next path, which holds a
+    ''' "/", and presses its open or save button).
     ''' </summary>
     Friend Sub Answer(ParamArray captions() As String)
         For Each c In captions
@@ -64,6 +64,7 @@ Friend Module Ui
                 If Environment.TickCount - fileDialogSeen < 500 Then Return
                 box.Text = path
                 answers.Dequeue()
+                fileDialog = Nothing
                 go.PerformClick()
                 Return
             End If
