@@ -633,10 +633,10 @@ Public Class FGrid
                 Dr = DTbl.NewRow
                 Dr(0) = .ichiToshiNum
                 str = MapMoji2(tempset(j))
-                Dr(1) = str(6)
+                Dr(2) = str(6)
                 ' Choose maps tateyoko 1 to "縦" and 2 to "横"; any other value gives Nothing.
                 tyoyoko = Choose(.tateyoko, "縦", "横")
-                Dr(2) = tyoyoko
+                Dr(1) = tyoyoko
                 Dr(3) = .zaiMei
                 Dr(4) = .nagasaKei
                 If .yobiStr = "F" Then

@@ -1200,6 +1200,7 @@ Module Module2
                                 mapLocal(jj).ichiDepth = mapGR(menSiji).ichiMene
 
                                 mapLocal(jj).ichiYokoNum = cell
+                                mapLocal(jj).ichiTateNum = retsu
                                 If zaiFugo = 1 Then
                                     mapLocal(jj).yobiStr = "F"
                                 Else
@@ -1275,6 +1276,7 @@ Module Module2
                                 mapLocal(jj).nagasaKei += ((.narabiIDVol(cell)) Mod 1) * 100 + defsGL.RkudeHaba
                                 mapLocal(jj).ichiDepth = mapGR(menSiji).ichiMene
                                 mapLocal(jj).ichiYokoNum = cell
+                                mapLocal(jj).ichiTateNum = retsu
                                 If zaiFugo = 4 Then
                                     mapLocal(jj).yobiStr = "F"
                                 Else

@@ -24,6 +24,7 @@ Public Class TallyTests
                      For Each pass In {1, 2}
                          g.ButBuzai.PerformClick()
                          Assert.Equal(12, g.DataGrid1.Rows.Count)
+                         Assert.Equal({"1|縦|1-1-1|F4(20,20)  |435|550", "2|縦|1-3-1|F4(20,20)  |435|550"}, Rows(g).Take(2))
                          Assert.Equal("番号", g.DataGrid1.Columns(0).HeaderText)
                          Assert.Equal("総金額　6,000 円", g.Label2.Text)
                          g.Butsyukei.PerformClick()
@@ -84,7 +85,7 @@ Public Class TallyTests
                      g.ButCSV.PerformClick()
                      Dim lines = File.ReadAllLines(Path.Combine(desktop, "9de10out.csv"))
                      Assert.Equal(19, lines.Length)
-                     Assert.Equal("1, 1面縦0列,F,4,20,20,435,縦,550,", lines(1))
+                     Assert.Equal("1, 1面縦1列,F,4,20,20,435,縦,550,", lines(1))
                      Assert.Equal({"1,F,4,20,20,435,6,3300", "2,F,3,20,20,340,6,2700", ",,,,合計,12"}, lines.Skip(16))
 
                      Answer(shot)
@@ -130,11 +131,11 @@ Public Class TallyTests
     ''' when none comes within a few seconds.
     ''' </summary>
     Private Shared Function NextPdf(folder As String, print As Action) As String
-        Dim before = If(Directory.Exists(folder), Directory.GetFiles(folder, "*.pdf"), {})
+        Dim start = Date.Now
         print()
         For wait = 1 To 40
             Threading.Thread.Sleep(250)
-            Dim made = If(Directory.Exists(folder), Directory.GetFiles(folder, "*.pdf").Except(before).FirstOrDefault(), Nothing)
+            Dim made = If(Directory.Exists(folder), Directory.GetFiles(folder, "*.pdf").FirstOrDefault(Function(f) File.GetLastWriteTime(f) > start), Nothing)
             If made IsNot Nothing AndAlso New FileInfo(made).Length > 0 Then
                 Threading.Thread.Sleep(500)
                 Using p = Process.Start(New ProcessStartInfo("pdftotext", $"""{made}"" -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
