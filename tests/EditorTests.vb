@@ -56,7 +56,7 @@ Public Class EditorTests
                      Click(ed, cells(2))
                      Click(ed, cells(4))
                      Assert.Equal({False, False, False, False, True, False}, cells.Select(Function(i) clickedd(i)))
-                     Dim r = DirectCast(GetType(Frmdtl).GetField("kukeiDG", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(ed), Rectangle())(cells(4))
+                     Dim r = Drawn(ed, cells(4))
                      Assert.Equal(Color.Pink.ToArgb, DirectCast(ed.PictureBox1.Image, Bitmap).GetPixel(r.X + r.Width \ 2, r.Y + r.Height \ 2).ToArgb)
 
                      Key(ed, Keys.S)

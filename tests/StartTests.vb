@@ -73,7 +73,7 @@ Public Class StartTests
     Public Sub Close_EndsTheMainWindowAndLeavesNoEditorToTheFinalizer()
         Dim top = InEditor(Sub(opened)
                            End Sub)
-        Dim ed = DirectCast(GetType(FormTop).GetField("ftop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(top), Frmdtl)
+        Dim ed = EditorOf(top)
         top.ButClose.PerformClick()
         Assert.True(top.IsDisposed)
         Assert.True(ed.IsDisposed)

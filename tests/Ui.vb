@@ -105,7 +105,7 @@ Friend Module Ui
         top.TextTateSu.Text = "4"
         top.TextOkuSu.Text = "2"
         If setup IsNot Nothing Then setup(top)
-        Dim ed = DirectCast(GetType(FormTop).GetField("ftop", Hidden).GetValue(top), Frmdtl)
+        Dim ed = EditorOf(top)
         Dim err As ExceptionDispatchInfo = Nothing
         Dim opener As New Timer With {.Interval = 50}
         AddHandler opener.Tick,
@@ -128,6 +128,13 @@ Friend Module Ui
     End Function
 
     ''' <summary>
+    ''' The editor that this main window opens with 開始 and 読み出し.
+    ''' </summary>
+    Friend Function EditorOf(top As FormTop) As Frmdtl
+        Return DirectCast(GetType(FormTop).GetField("ftop", Hidden).GetValue(top), Frmdtl)
+    End Function
+
+    ''' <summary>
     ''' Presses a key in the editor (its KeyUp handler).
     ''' </summary>
     Friend Sub Key(ed As Frmdtl, k As Keys)
@@ -146,9 +153,16 @@ Friend Module Ui
     ''' Clicks, in the editor's drawing, the middle of the cell that LinkG(i) stands for.
     ''' </summary>
     Friend Sub Click(ed As Frmdtl, i As Integer)
-        Dim r = DirectCast(GetType(Frmdtl).GetField("kukeiDG", Hidden).GetValue(ed), Rectangle())(i)
+        Dim r = Drawn(ed, i)
         Mouse(ed, "PictureBox1_Click", r.X + r.Width \ 2, r.Y + r.Height \ 2)
     End Sub
+
+    ''' <summary>
+    ''' Where the editor's drawing shows the cell that LinkG(i) stands for.
+    ''' </summary>
+    Friend Function Drawn(ed As Frmdtl, i As Integer) As Rectangle
+        Return DirectCast(GetType(Frmdtl).GetField("kukeiDG", Hidden).GetValue(ed), Rectangle())(i)
+    End Function
 
     ''' <summary>
     ''' The first LinkG index with this view, face, row and cell.
