@@ -46,6 +46,7 @@ Public Class FGrid
             Panel2.Location = New Point(2, 2)
             Panel2.Size = New Size(462, 200)
             Chknara.Checked = True
+            PrintDocument1.DefaultPageSettings.Landscape = True
 
             Tips.SetToolTip(ButPrtSet, " プリンタを指定して印刷 ")
             Tips.SetToolTip(ButPrt, " 既定プリンタで印刷 ")
@@ -891,7 +892,6 @@ Public Class FGrid
         End With
 
         PrintDocument1.DefaultPageSettings.Margins.Top = 0
-        e.PageSettings.Landscape = True
         If Chknara.Checked = True Then
             clkSyukei()
             onePGL = subGetHiroi(mapGL, kihonSqG)

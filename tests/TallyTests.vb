@@ -115,6 +115,8 @@ Public Class TallyTests
                      Dim printed = NextPdf(pdfs, Sub() g.ButPrt.PerformClick())
                      Assert.Contains("呼び名 : F4(20,20)", printed)
                      Assert.Contains("6,000 円", printed)
+                     ' The page is landscape, so a cutting-plan line keeps its 額計 at the right end.
+                     Assert.Contains("額計： 2,000円", printed)
                      Answer("OK")
                      Assert.Contains("呼び名 : F3(20,20)", NextPdf(pdfs, Sub() g.ButPrtSet.PerformClick()))
                      AddHandler g.PrintDocument1.EndPrint, closePreview
