@@ -62,8 +62,6 @@ Public Class FormTop
         inttateStartG = 0  ' 初期表示は縦から
         If RadSyoko.Checked = True Then inttateStartG = -1
 
-        defsGL.jobOK = True
-
         ' The check boxes are kept opposite each other, so exactly one of the two calculations
         ' runs.
         If ChkKabe.Checked Then
@@ -72,6 +70,7 @@ Public Class FormTop
             Call chkCellsu(zentaiGL)
         End If
         If zentaiGL.jobOK = False Then Exit Sub
+        defsGL.jobOK = True
 
         ' These are stored before ShowDialog, so the values are already set while the editor is
         ' open.

@@ -314,6 +314,8 @@ Partial Public Class Frmdtl
                 ' search.
                 For Each clickRect In kukeiDG
                     If clickRect.Contains(e.X, e.Y) Then
+                        ' A blank filler (GamenBetu 8) is no cell, so a click on it changes nothing.
+                        If LinkG(i).GamenBetu = 8 Then Exit Sub
                         SelRectG = clickRect
                         selectNumG = i
                         ' aida2G and aida1G keep the previous and current picks, which range mode
@@ -370,26 +372,28 @@ Partial Public Class Frmdtl
                                 ' change, so every cell of the run flips together instead of
                                 ' toggling one by one.
                                 Dim clickZa As Boolean = Not clickedd(selectNumG)          'カーソルしたのが配線の何番目か
-                                ' Walks backward through middle codes "2" and "7" until a
-                                ' start-type code ends the run. Code "0" leaves the handler at
-                                ' once, so the redraw at the end is skipped.
+                                ' Walks backward through middle codes "2" and "7", and from a
+                                ' clicked end "3" or "8", until a start-type code ends the run.
+                                ' Code "0" leaves the handler at once, so the redraw at the end is
+                                ' skipped.
                                 Do                                                            '後ろの探索
                                     Select Case LinkG(selectNumG - ii).zokuse               '選択されたのは本線か？
                                         Case Is = "0"           '配線なし
                                             Exit Sub
-                                        Case Is = "1", "3", "4", "6", "8", "9"       '本線 or マルの場合
+                                        Case Is = "1", "4", "6", "9"       '本線 or マルの場合
                                             clickedd(selectNumG - ii) = clickZa
                                             Exit Do
-                                        Case Is = "2", "7"
+                                        Case Is = "2", "3", "7", "8"
                                             clickedd(selectNumG - ii) = clickZa
                                             ii += 1
                                     End Select
                                 Loop
                                 ii = 1
-                                ' Walks forward the same way, but here code "0" only stops the
-                                ' walk. Code "5" also ends the run on this side, and that end cell
-                                ' is still marked.
-                                Do                                           'カッコのときも終了にする。カーソルしたのが配線の何番目か
+                                ' Walks forward the same way from a cell that is not the run's
+                                ' end, up to the last link, but here code "0" only stops the walk.
+                                ' Code "5" also ends the run on this side, and that end cell is
+                                ' still marked.
+                                Do Until LinkG(selectNumG).zokuse = 3 Or LinkG(selectNumG).zokuse = 8 Or selectNumG + ii = LinkG.Length  'カッコのときも終了にする。カーソルしたのが配線の何番目か
                                     Select Case LinkG(selectNumG + ii).zokuse               '選択されたのは本線か？
                                         Case Is = "0"           '配線なし
                                             Exit Do

@@ -256,7 +256,7 @@ Partial Public Class Frmdtl
             tateyoko = LLink(selectNumG).tateyoko
             cellN = LLink(selectNumG).cellBango
             retuN = LLink(selectNumG).retuBango
-            If tateyoko = 1 Then
+            If tateyoko = 2 Then
                 ichiX = cellN
                 ichiY = retuN - 1
             Else
@@ -264,7 +264,7 @@ Partial Public Class Frmdtl
                 ichiY = cellN
             End If
             ' Grid position times the cell pitch. With pitch RcellHaba + RkudeHaba = 50, cell 3
-            ' and row 2 in a tateyoko 1 row give (150, 50).
+            ' and row 2 in a tateyoko 1 row give (50, 150).
             kuri.X = ichiX * (kihon.RcellHaba + kihon.RkudeHaba)
             kuri.Y = ichiY * (kihon.RcellHaba + kihon.RkudeHaba)
             subClickZahyo = kuri

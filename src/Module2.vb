@@ -1474,7 +1474,7 @@ Module Module2
                                 mapRet.KnarabiIDA(kanri) = .narabiIDA(retu)
                                 mapRet.KnarabiIDVol(kanri) = defsGL.RkudeHaba + (.narabiIDVol(retu) Mod 1) * 100
                                 mapRet.nagasaKei += mapRet.KnarabiIDVol(kanri)
-                                mapRet.ENobi = (.narabiIDVol(retu) Mod 1) * 100
+                                mapRet.TNobi = (.narabiIDVol(retu) Mod 1) * 100
                                 mapRet.MasuSu += 1
                                 kanri += 1
 

@@ -24,10 +24,18 @@ Public Class EditorTests
     <Fact>
     Public Sub Start_WithANonNumericCount_IsRefusedAndOpensNoEditor()
         Dim opened = False
+        ' As at the program's start, no design has been made.
+        mapGL = Nothing
+        defsGL.jobOK = False
         Dim top = InEditor(Sub(ed) opened = True, setup:=Sub(t) t.TextYokoSu.Text = "abc")
         Assert.False(opened)
         Assert.False(zentaiGL.jobOK)
         Assert.Equal("1", top.TextYokoSu.Text)
+        ' 読み出し, cancelled, then draws no design and the main window stays.
+        Answer("Cancel")
+        top.ButLoad.PerformClick()
+        Assert.Equal(0, Unanswered)
+        Assert.True(top.Visible)
     End Sub
 
     <Fact>
@@ -58,6 +66,9 @@ Public Class EditorTests
                      Assert.Equal({False, False, False, False, True, False}, cells.Select(Function(i) clickedd(i)))
                      Dim r = Drawn(ed, cells(4))
                      Assert.Equal(Color.Pink.ToArgb, DirectCast(ed.PictureBox1.Image, Bitmap).GetPixel(r.X + r.Width \ 2, r.Y + r.Height \ 2).ToArgb)
+                     ' クリック位置: in the leftmost vertical row, the fifth cell is four pitches high.
+                     Dim at = GetType(Frmdtl).GetMethod("subClickZahyo", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ed, {LinkG, defsGL})
+                     Assert.Equal(New Point(0, 4 * (defsGL.RcellHaba + defsGL.RkudeHaba)), at)
 
                      Key(ed, Keys.S)
                      Click(ed, cells(2))
@@ -65,11 +76,22 @@ Public Class EditorTests
                      Click(ed, cells(3))
                      Click(ed, cells(3))
                      Assert.Equal({False, False, True, False, True, False}, cells.Select(Function(i) clickedd(i)))
+                     ' A white filler beside the vertical view is no cell: a click on it changes nothing.
+                     Dim before = clickedd.ToArray()
+                     Click(ed, Array.FindIndex(LinkG, Function(l) l.GamenBetu = 8))
+                     Assert.Equal(before, clickedd)
 
+                     ' A bar is selected whole from its start, a middle cell or its end, and
+                     ' not the bar of the next row.
+                     Key(ed, Keys.R)
+                     Click(ed, Link(1, 1, 2, 0))
+                     Key(ed, Keys.V)
                      Key(ed, Keys.Q)
-                     Click(ed, cells(2))
-                     Assert.All(cells, Sub(i) Assert.True(clickedd(i)))
-                     Assert.False(clickedd(Link(1, 1, 2, 0)))
+                     For Each c In {0, 2, 5}
+                         Click(ed, cells(c))
+                         Assert.All(cells, Sub(i) Assert.True(clickedd(i)))
+                         Assert.False(clickedd(Link(1, 1, 2, 0)))
+                     Next
 
                      Key(ed, Keys.W)
                      Click(ed, cells(1))
@@ -82,6 +104,15 @@ Public Class EditorTests
                                                                 End Function)
                      Assert.Equal({"１つ列", "複数列", "複数　本"}, modes)
                  End Sub)
+        ' On 4 / 3 / 2 the last cell of the view from above holds a bar, and selects it.
+        InEditor(Sub(ed)
+                     Key(ed, Keys.Q)
+                     Click(ed, LinkG.Length - 1)
+                     Assert.True(clickedd(LinkG.Length - 1))
+                 End Sub, setup:=Sub(t)
+                                     t.TextYokoSu.Text = "4"
+                                     t.TextTateSu.Text = "3"
+                                 End Sub)
     End Sub
 
     <Fact>
@@ -113,6 +144,10 @@ Public Class EditorTests
                      ed.ButCut.PerformClick()
                      Assert.Equal("124223", Row(1, 1))
                      Assert.Equal("40.4", mapGL(1).retu(1).narabiIDVol(2))
+                     ' The piece after the joint shows the start extension that the tally gives it.
+                     Click(ed, Link(1, 1, 1, 3))
+                     Assert.Equal(subGetHiroi(mapGL, kihonSqG).First(Function(p) p.ichiYokoNum = 2).TNobi.ToString, ed.ComBShi.Text)
+                     Click(ed, Link(1, 1, 1, 2))
                      ed.ButCut.PerformClick()
                      Assert.Equal("122223", Row(1, 1))
                      Assert.Equal(defsGL.RcellHaba.ToString, mapGL(1).retu(1).narabiIDVol(2))
