@@ -67,7 +67,7 @@ Public Class EditorTests
                      Dim r = Drawn(ed, cells(4))
                      Assert.Equal(Color.Pink.ToArgb, DirectCast(ed.PictureBox1.Image, Bitmap).GetPixel(r.X + r.Width \ 2, r.Y + r.Height \ 2).ToArgb)
                      ' クリック位置: in the leftmost vertical row, the fifth cell is four pitches high.
-                     Dim at = GetType(Frmdtl).GetMethod("subClickZahyo", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ed, {LinkG, defsGL})
+                     Dim at = GetType(Frmdtl).GetMethod("subClickZahyo", Hidden).Invoke(ed, {LinkG, defsGL})
                      Assert.Equal(New Point(0, 4 * (defsGL.RcellHaba + defsGL.RkudeHaba)), at)
 
                      Key(ed, Keys.S)

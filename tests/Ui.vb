@@ -10,7 +10,7 @@ Imports CallaRix
 Friend Module Ui
     Friend ReadOnly Src As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../src")) & "/"
     Friend ReadOnly Work As String = Path.Combine(Path.GetTempPath(), "callarix-tests") & "/"
-    Private Const Hidden = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+    Friend Const Hidden = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
 
     ''' <summary>
     ''' Loads kude.def and the price file it names, as Sub Main does.
