@@ -410,6 +410,12 @@ Module Module1
             Application.DoEvents()
 
             fm.Close()
+            ' Mono ignores Close while another modal form holds the focus, so FrmMSG's wait in
+            ' Closing does not run: wait here and take the form down.
+            If Not fm.IsDisposed Then
+                Threading.Thread.Sleep(CInt(waitTime * 1000))
+                fm.Dispose()
+            End If
         End If
     End Sub
 End Module

@@ -18,6 +18,16 @@ Public Class StartTests
 
     <Fact>
     Public Sub TimedMessage_ShowsItsTextAndClosesByItself()
+        ShowsAndCloses()
+        ' Once a modal window holds the keyboard focus, as the editor does when clicked.
+        InEditor(Sub(ed)
+                     Run("xdotool", $"windowfocus --sync {ed.Handle}")
+                     Application.DoEvents()
+                     ShowsAndCloses()
+                 End Sub)
+    End Sub
+
+    Private Sub ShowsAndCloses()
         Dim seen As String = Nothing
         Dim watching = True
         Dim watcher As New Threading.Thread(
