@@ -46,7 +46,6 @@ Public Class FGrid
             Panel2.Location = New Point(2, 2)
             Panel2.Size = New Size(462, 200)
             Chknara.Checked = True
-            PrintDocument1.DefaultPageSettings.Landscape = True
 
             Tips.SetToolTip(ButPrtSet, " プリンタを指定して印刷 ")
             Tips.SetToolTip(ButPrt, " 既定プリンタで印刷 ")
@@ -867,6 +866,12 @@ Public Class FGrid
         Dim StandardS As Single = defsGL.prtEy / (defsGL.prtEy - tateSize)
         Dim heimen As Integer = Math.Max(zentaiGL.sunpoYokoSize + zentaiGL.sunpoOkuSize, zentaiGL.sunpoTateSize + zentaiGL.sunpoOkuSize)
         Dim datL(500) As String
+        ' Mono's printer places text in points but lines in hundredths of an inch; counting in points
+        ' scaled by 0.72 puts both in hundredths. The preview bitmap already agrees.
+        If Not PrintDocument1.PrintController.IsPreview Then
+            e.Graphics.PageUnit = GraphicsUnit.Point
+            e.Graphics.ScaleTransform(0.72, 0.72)
+        End If
 
         With drawtyp
             .drawS = e.Graphics
@@ -892,6 +897,7 @@ Public Class FGrid
         End With
 
         PrintDocument1.DefaultPageSettings.Margins.Top = 0
+        e.PageSettings.Landscape = True
         If Chknara.Checked = True Then
             clkSyukei()
             onePGL = subGetHiroi(mapGL, kihonSqG)

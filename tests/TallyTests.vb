@@ -115,7 +115,8 @@ Public Class TallyTests
                      Dim printed = NextPdf(pdfs, Sub() g.ButPrt.PerformClick())
                      Assert.Contains("呼び名 : F4(20,20)", printed)
                      Assert.Contains("6,000 円", printed)
-                     ' The page is landscape, so a cutting-plan line keeps its 額計 at the right end.
+                     ' Text and lines are laid out in the same unit, so a cutting-plan line keeps its
+                     ' 額計 at the right end.
                      Assert.Contains("額計： 2,000円", printed)
                      Answer("OK")
                      Assert.Contains("呼び名 : F3(20,20)", NextPdf(pdfs, Sub() g.ButPrtSet.PerformClick()))
@@ -124,7 +125,10 @@ Public Class TallyTests
                      RemoveHandler g.PrintDocument1.EndPrint, closePreview
 
                      g.ChkGraph.Checked = True
-                     Assert.Contains("全体寸法", NextPdf(pdfs, Sub() g.ButPrt.PerformClick()))
+                     Dim drawing = NextPdf(pdfs, Sub() g.ButPrt.PerformClick())
+                     Assert.Contains("全体寸法", drawing)
+                     ' The caption "←　側面図　↓上面図　↑正面図", which pdftotext breaks into lines.
+                     Assert.All({"側面図", "上面図", "正面図"}, Sub(w) Assert.Contains(w, drawing))
                  End Sub)
     End Sub
 
