@@ -94,10 +94,11 @@ Public Class FGrid
         With SaveDialog1
             .Filter = "kude files (*.jpg)|*.*"
             .DefaultExt = "jpg"
-            .FileName = fNameGL + "_k." + .DefaultExt
+            .FileName = System.IO.Path.GetFileNameWithoutExtension(fNameGL) + "_k." + .DefaultExt
             If (.ShowDialog = DialogResult.Cancel) Then
                 Application.DoEvents()
                 subDelay(1, 1, "キャンセル　")
+                kmen.Dispose()
                 Exit Sub
             End If
             .OverwritePrompt = True    ' チェック入れた
@@ -901,7 +902,7 @@ Public Class FGrid
         If Chknara.Checked = True Then
             clkSyukei()
             onePGL = subGetHiroi(mapGL, kihonSqG)
-            onePGL = subGetGaku(mapGL, kakakuGL)
+            onePGL = subGetGaku(onePGL, kakakuGL)
             datL(1) = defsGL.Title
             datL(2) = defsGL.Owne
             datL(3) = defsGL.Adrss
@@ -935,7 +936,7 @@ Public Class FGrid
             PrtStr1(drawtyp, prtPlot, datL)
         ElseIf ChkList1.Checked = True Then
             onePGL = subGetHiroi(mapGL, kihonSqG)
-            onePGL = subGetGaku(mapGL, kakakuGL)
+            onePGL = subGetGaku(onePGL, kakakuGL)
             datL(1) = defsGL.Title
             datL(2) = defsGL.Owne
             datL(3) = defsGL.Adrss
@@ -1041,9 +1042,11 @@ Public Class FGrid
         ' fields 2 to 5 the end points. The text goes 10 right and 3 down from the line's start.
         For j = 9 To jKaisuu
             str = prtLdata(j - 8).Split(",")
+            Dim linePen As New System.Drawing.Pen(Color.Black, CInt(str(1)))
             drawsetp.drawS.DrawLine( _
-                               New System.Drawing.Pen(Color.Black, CInt(str(1))), _
+                               linePen, _
                                 CInt(str(2)) + zikuX, CInt(str(3)) + zikuY, CInt(str(4)) + zikuX, CInt(str(5)) + zikuY)
+            linePen.Dispose()
             Dim pi1 As Integer = CInt(str(2)) + 10 '調整 ちょっと右下へ
             Dim pi2 As Integer = CInt(str(3)) + 3
             drawsetp.drawS.DrawString( _
@@ -1056,9 +1059,11 @@ Public Class FGrid
         ' After the loop j is jKaisuu + 1, so one more ruling line closes the table, and prtLdata
         ' needs rows up to jKaisuu - 7.
         str = prtLdata(j - 8).Split(",")
+        Dim lastPen As New System.Drawing.Pen(Color.Black, CInt(str(1)))
         drawsetp.drawS.DrawLine( _
-                           New System.Drawing.Pen(Color.Black, CInt(str(1))), _
+                           lastPen, _
                             CInt(str(2)) + zikuX, CInt(str(3)) + zikuY, CInt(str(4)) + zikuX, CInt(str(5)) + zikuY)
+        lastPen.Dispose()
     End Sub
 
 
@@ -1474,7 +1479,7 @@ Public Class FGrid
         dgrid.ScrollBars = ScrollBars.Horizontal
         dgrid.ReadOnly = False
         dgrid.AllowUserToAddRows = True
-        dgrid.AllowUserToDeleteRows = True
+        dgrid.AllowUserToDeleteRows = False
         dgrid.AllowUserToOrderColumns = False
         dgrid.AllowUserToResizeColumns = False
         dgrid.AllowUserToResizeRows = False
@@ -1513,10 +1518,10 @@ Public Class FGrid
         Dim str1 As String
         Dim str2 As String()
 
-        ' The file is read in full before the writer opens it, because opening with append False
-        ' empties it.
+        ' The file is read in full and the new lines are gathered in memory; the file is rewritten
+        ' only once they are all made, so a failure on the way leaves it as it was.
         Dim str00() As String = IO.File.ReadAllLines(fileD, System.Text.Encoding.Default)
-        Dim sw As New IO.StreamWriter(fileD, False, System.Text.Encoding.Default)
+        Dim sw As New IO.StringWriter
         str = ""
         str1 = ""
         For Each tmp As String In str00
@@ -1529,25 +1534,25 @@ Public Class FGrid
                     Case "#Title"
                         ' dvl maps each key to the grid row gridDataInn2 gave it, so the grid rows
                         ' must stay in the order they were loaded.
-                        defsGL.Title = DGV2.Item(1, dvl(0)).Value
+                        defsGL.Title = DGV2.Item(1, dvl(0)).Value.ToString
                         str1 = str2(0) & "," & defsGL.Title & "," & str2(2)
                     Case "#Own"
-                        defsGL.Owne = DGV2.Item(1, dvl(1)).Value
+                        defsGL.Owne = DGV2.Item(1, dvl(1)).Value.ToString
                         str1 = str2(0) & "," & defsGL.Owne & "," & str2(2)
                     Case "#Adres"
-                        defsGL.Adrss = DGV2.Item(1, dvl(2)).Value
+                        defsGL.Adrss = DGV2.Item(1, dvl(2)).Value.ToString
                         str1 = str2(0) & "," & defsGL.Adrss & "," & str2(2)
                     Case "#Tel"
-                        defsGL.tell = DGV2.Item(1, dvl(3)).Value
+                        defsGL.tell = DGV2.Item(1, dvl(3)).Value.ToString
                         str1 = str2(0) & "," & defsGL.tell & "," & str2(2)
                     Case "#Fax"
-                        defsGL.faxx = DGV2.Item(1, dvl(4)).Value
+                        defsGL.faxx = DGV2.Item(1, dvl(4)).Value.ToString
                         str1 = str2(0) & "," & defsGL.faxx & "," & str2(2)
                     Case "#Tanto"
-                        defsGL.tantou = DGV2.Item(1, dvl(5)).Value
+                        defsGL.tantou = DGV2.Item(1, dvl(5)).Value.ToString
                         str1 = str2(0) & "," & defsGL.tantou & "," & str2(2)
                     Case "#Mail"
-                        defsGL.mail = DGV2.Item(1, dvl(6)).Value
+                        defsGL.mail = DGV2.Item(1, dvl(6)).Value.ToString
                         str1 = str2(0) & "," & defsGL.mail & "," & str2(2)
                     Case Else
                         str1 = str
@@ -1559,6 +1564,7 @@ Public Class FGrid
             End If
         Next
         sw.Close()
+        IO.File.WriteAllText(fileD, sw.ToString, System.Text.Encoding.Default)
     End Sub
 
 End Class

@@ -99,7 +99,7 @@ Public Class FormTop
             If IsNumeric(TextZenTakasa.Text) Then
                 ' A height is accepted only if it is strictly greater than one cell plus three
                 ' RkudeHaba widths and strictly less than MaxTaka.
-                If CType(TextZenTakasa.Text, Integer) < defsGL.MaxTaka And CType(TextZenTakasa.Text, Integer) > (defsGL.RcellHaba + defsGL.RkudeHaba * 3) Then
+                If CType(TextZenTakasa.Text, Double) < defsGL.MaxTaka And CType(TextZenTakasa.Text, Double) > (defsGL.RcellHaba + defsGL.RkudeHaba * 3) Then
                     zentaiGL.sunpoTateSize = CType(TextZenTakasa.Text, Integer)  ' 全体の高さ
                 Else
                     MsgBox("値が不当です。", MsgBoxStyle.Information)
@@ -112,7 +112,7 @@ Public Class FormTop
                 TextZenTakasa.Focus()
             End If
             If IsNumeric(TextZenhaba.Text) Then
-                If CType(TextZenhaba.Text, Integer) < defsGL.MaxHaba And CType(TextZenhaba.Text, Integer) > (defsGL.RcellHaba + defsGL.RkudeHaba * 3) Then
+                If CType(TextZenhaba.Text, Double) < defsGL.MaxHaba And CType(TextZenhaba.Text, Double) > (defsGL.RcellHaba + defsGL.RkudeHaba * 3) Then
                     zentaiGL.sunpoYokoSize = CType(TextZenhaba.Text, Integer) ' 全体の幅 
                 Else
                     MsgBox("値が不当です。", MsgBoxStyle.Information)
@@ -125,7 +125,7 @@ Public Class FormTop
                 TextZenhaba.Focus()
             End If
             If IsNumeric(TextOkuyuki.Text) Then
-                If CType(TextOkuyuki.Text, Integer) < defsGL.MaxOku And CType(TextOkuyuki.Text, Integer) > ((defsGL.RzaiHaba * 2) - defsGL.RzaiAtusa) Then
+                If CType(TextOkuyuki.Text, Double) < defsGL.MaxOku And CType(TextOkuyuki.Text, Double) > ((defsGL.RzaiHaba * 2) - defsGL.RzaiAtusa) Then
                     zentaiGL.sunpoOkuSize = CType(TextOkuyuki.Text, Integer) ' 全体の奥行き
                 Else
                     MsgBox("値が不当です。", MsgBoxStyle.Information)
@@ -161,8 +161,8 @@ Public Class FormTop
                 ' The depth pitch is RzaiHaba*2 - RkudeHukasa*4. With 30 and 5 the pitch is 40, so
                 ' a depth of 300 gives 7.
                 chkdata.sunpoOkuSu = (chkdata.sunpoOkuSize \ ((defsGL.RzaiHaba * 2) - ((defsGL.RkudeHukasa * 4))))
-                chkdata.sizeMenSu = (chkdata.sunpoOkuSu * 2) - 1
-                chkdata.sunpoOkuAmari = chkdata.sizeMenSu Mod ((defsGL.RzaiHaba * 2) - ((defsGL.RkudeHukasa * 4)))
+                chkdata.sizeMenSu = (chkdata.sunpoOkuSu * 2) + 1
+                chkdata.sunpoOkuAmari = chkdata.sunpoOkuSize Mod ((defsGL.RzaiHaba * 2) - ((defsGL.RkudeHukasa * 4)))
             End If
             TextYokoSu.Text = chkdata.sizeYokosu.ToString
             TextTateSu.Text = chkdata.sizeTatesu.ToString
@@ -181,7 +181,7 @@ Public Class FormTop
             If IsNumeric(TextYokoSu.Text) Then
                 ' MaxHaba / RcellHaba uses floating division, so the limit is compared as a
                 ' fraction rather than truncated.
-                If CType(TextYokoSu.Text, Integer) > defsGL.MaxHaba / defsGL.RcellHaba Or CType(TextYokoSu.Text, Integer) < 1 Then
+                If CType(TextYokoSu.Text, Double) > defsGL.MaxHaba / defsGL.RcellHaba Or CType(TextYokoSu.Text, Double) < 1 Then
                     MsgBox("値が範囲外です", MsgBoxStyle.Information)
                     TextYokoSu.Text = "1"
                 Else
@@ -197,7 +197,7 @@ Public Class FormTop
             End If
 
             If IsNumeric(TextTateSu.Text) Then
-                If CType(TextTateSu.Text, Integer) > defsGL.MaxTaka / defsGL.RcellHaba Or CType(TextTateSu.Text, Integer) < 1 Then
+                If CType(TextTateSu.Text, Double) > defsGL.MaxTaka / defsGL.RcellHaba Or CType(TextTateSu.Text, Double) < 1 Then
                     MsgBox("値が範囲外です", MsgBoxStyle.Information)
                     TextTateSu.Text = "1"
                 Else
@@ -211,7 +211,7 @@ Public Class FormTop
             End If
 
             If IsNumeric(TextOkuSu.Text) Then
-                If CType(TextOkuSu.Text, Integer) > defsGL.MaxOku / defsGL.RzaiHaba Or CType(TextOkuSu.Text, Integer) < 1 Then
+                If CType(TextOkuSu.Text, Double) > defsGL.MaxOku / defsGL.RzaiHaba Or CType(TextOkuSu.Text, Double) < 1 Then
                     MsgBox("値が範囲外です", MsgBoxStyle.Information)
                     TextOkuSu.Text = "1"
                 Else
@@ -264,7 +264,7 @@ Public Class FormTop
 
     End Sub
 
-    Private Sub ChkCell_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub ChkCell_CheckedChanged(sender As Object, e As EventArgs) Handles ChkCell.CheckedChanged
         ChkKabe.Checked = Not (ChkCell.Checked)
         If ChkCell.Checked Then
             TextZenhaba.BorderStyle = BorderStyle.FixedSingle
@@ -276,7 +276,7 @@ Public Class FormTop
         End If
     End Sub
 
-    Private Sub ChkKabe_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub ChkKabe_CheckedChanged(sender As Object, e As EventArgs) Handles ChkKabe.CheckedChanged
         ChkCell.Checked = Not (ChkKabe.Checked)
         If ChkKabe.Checked Then
             TextZenhaba.BorderStyle = BorderStyle.Fixed3D

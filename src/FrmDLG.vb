@@ -92,7 +92,7 @@ Public Class FrmDLG
             ' flg(1) is reused here, so the depth step depends only on TextOkuSu being numeric.
             tokusu = culchk(Me.TextOkuSu.Text, flg(1))
             If flg(1) > 0 Then
-                Me.TextOkuSun.Text = (tokusu * (defsGL.RzaiHaba * 2 - defsGL.RkudeHukasa * 2)).ToString
+                Me.TextOkuSun.Text = ((tokusu - 1) * (defsGL.RzaiHaba - defsGL.RkudeHukasa * 4) + tokusu * defsGL.RzaiHaba).ToString
             End If
 
 

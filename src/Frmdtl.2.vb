@@ -172,10 +172,13 @@ Partial Public Class Frmdtl
 		case 0
 			exit Sub
 		end select
+		If Not (IsNumeric(ComBShi.Text) And IsNumeric(ComBSyu.Text)) Then
+			subDelay(1.0F, 1, "数値だけを受け付けます")
+			Exit Sub
+		End If
 
 		h = 0
-		' Each clicked link gets the chosen lengths applied to the whole row it belongs to. CInt
-		' throws if either combo box holds text that is not a number.
+		' Each clicked link gets the chosen lengths applied to the whole row it belongs to.
 		For h = 0 To LinkG.Length - 1 Step 1
 	        If (clickedd(h) = True) Then
 				ban = LinkG(h).menBango

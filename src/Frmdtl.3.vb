@@ -38,7 +38,8 @@ Partial Public Class Frmdtl
             End If
 
             ' A fresh bitmap sized to the box is made on every redraw, and drawd.drawS draws into
-            ' it.
+            ' it. The one it replaces is disposed.
+            If PictureBox1.Image IsNot Nothing Then PictureBox1.Image.Dispose()
             PictureBox1.Image = New Bitmap(PictureBox1.Width, PictureBox1.Height)   ' イメージオブジェクトを作成する
             With drawd
                 .drawS = Graphics.FromImage(PictureBox1.Image)
@@ -56,6 +57,8 @@ Partial Public Class Frmdtl
 
             setPB1(iniPlot)            'Frmset
             Dim seru As New Point()
+            If Not IsNumeric(TextHPitch.Text) Then TextHPitch.Text = "1"
+            If Not IsNumeric(TextVPitch.Text) Then TextVPitch.Text = "1"
             seru.X = CInt(TextHPitch.Text)
             seru.Y = CInt(TextVPitch.Text)
 
@@ -197,6 +200,8 @@ Partial Public Class Frmdtl
                 drawd.drawS.DrawString(dStrP(i).strin, myF, dStrP(i).brs, dStrP(i).ichi.X, dStrP(i).ichi.Y)
             Next
             Call subDrawStrs(drawd, iniPlot)
+            drawd.drawS.Dispose() : drawd.myf.Dispose() : drawd.myp.Dispose() : drawd.brs.Dispose()
+            myPen.Dispose() : myF.Dispose() : myPens.Dispose()
 
         End If
     End Sub
@@ -373,14 +378,14 @@ Partial Public Class Frmdtl
                                 ' toggling one by one.
                                 Dim clickZa As Boolean = Not clickedd(selectNumG)          'カーソルしたのが配線の何番目か
                                 ' Walks backward through middle codes "2" and "7", and from a
-                                ' clicked end "3" or "8", until a start-type code ends the run.
-                                ' Code "0" leaves the handler at once, so the redraw at the end is
-                                ' skipped.
+                                ' clicked end "3" or "8", until a start-type code or "5" ends the
+                                ' run. Code "0" leaves the handler at once, so the redraw at the end
+                                ' is skipped.
                                 Do                                                            '後ろの探索
                                     Select Case LinkG(selectNumG - ii).zokuse               '選択されたのは本線か？
                                         Case Is = "0"           '配線なし
                                             Exit Sub
-                                        Case Is = "1", "4", "6", "9"       '本線 or マルの場合
+                                        Case Is = "1", "4", "5", "6", "9"       '本線 or マルの場合
                                             clickedd(selectNumG - ii) = clickZa
                                             Exit Do
                                         Case Is = "2", "3", "7", "8"

@@ -75,6 +75,7 @@ Partial Public Class Frmdtl
 
         End If
 
+        pn.Dispose() : stfont.Dispose()
         Return drawPoint
     End Function
     Friend Sub subDrawStrs(ByRef drw As Module2.DrawSetM,
@@ -230,6 +231,7 @@ Partial Public Class Frmdtl
             .brs = Brushes.Magenta
         End With
 
+        stfont.Dispose()
         stfont = New Font("MS UI Gothic", 10)
 
         ' Draws entries 0 to 21.
@@ -237,6 +239,7 @@ Partial Public Class Frmdtl
             drw.drawS.DrawString(drwStr(i).strin,
                       stfont, drwStr(i).brs, drwStr(i).ichi.X, drwStr(i).ichi.Y)
         Next
+        pn.Dispose() : stfont.Dispose()
 
         ' Must run after entries 16 and 18 are built. The difference readout then compares this
         ' click with the one from the previous redraw.
@@ -422,8 +425,8 @@ Partial Public Class Frmdtl
                 For r = 1 To mapOn(c).retu.Length - 1
                     mapOn(c).retu(r).narabiIDA = retu(r).narabiIDA.Clone
                     mapOn(c).retu(r).narabiID = retu(r).narabiID.Clone
-                    mapOn(c).retu(r).Tnobi = retu(r).Tnobi
-                    mapOn(c).retu(r).Enobi = retu(r).Enobi
+                    mapOn(c).retu(r).Tnobi = retu(r).Tnobi.Clone
+                    mapOn(c).retu(r).Enobi = retu(r).Enobi.Clone
                     mapOn(c).retu(r).narabiIDVol = retu(r).narabiIDVol.Clone
                     mapOn(c).retu(r).narabiIDVol2 = retu(r).narabiIDVol2.Clone
                 Next
@@ -431,8 +434,8 @@ Partial Public Class Frmdtl
                 For r = 1 To mapOn(c).retu.Length - 1
                     mapOn(c).retu(r).narabiIDA = retu2(r).narabiIDA.Clone
                     mapOn(c).retu(r).narabiID = retu2(r).narabiID.Clone
-                    mapOn(c).retu(r).Tnobi = retu2(r).Tnobi
-                    mapOn(c).retu(r).Enobi = retu2(r).Enobi
+                    mapOn(c).retu(r).Tnobi = retu2(r).Tnobi.Clone
+                    mapOn(c).retu(r).Enobi = retu2(r).Enobi.Clone
                     mapOn(c).retu(r).narabiIDVol = retu2(r).narabiIDVol.Clone
                     mapOn(c).retu(r).narabiIDVol2 = retu2(r).narabiIDVol2.Clone
                 Next
@@ -552,6 +555,7 @@ Partial Public Class Frmdtl
         End With
         ' Returns the DialogResult as an integer, where OK is 1 and Cancel is 2.
         subKikuZogen = F2.ShowDialog()
+        F2.Dispose()
     End Function
 
     Friend Sub tonext2(ByRef zentaiL As zentaiM, ByRef mapL() As mapM)

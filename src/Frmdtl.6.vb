@@ -199,11 +199,11 @@ Partial Public Class Frmdtl
                     '左のはんていです。
                     If Y < backRetu.narabiSu - 1 Then
                         ' This runs only when Y is not the last cell (narabiSu - 1). At Y+1, codes
-                        ' 3 and 9 are cleared, 2 becomes 1 and 7 becomes 6, the last two with
+                        ' 3 and 8 are cleared, 2 becomes 1 and 7 becomes 6, the last two with
                         ' length defsGL.RtanNobi. Because 7 is the half form of 2 (see
                         ' ButHan_Click), its neighbour keeps its half state.
                         Select Case backRetu.narabiIDA(Y + 1)
-                            Case "9"
+                            Case "8"
                                 backRetu.narabiIDA(Y + 1) = "0"
                                 backRetu.narabiIDVol(Y + 1) = "0"
                             Case "2"
@@ -414,7 +414,7 @@ Partial Public Class Frmdtl
         With SaveDlog1
             .Filter = "kude files (*.jpg)|*.*"
             .DefaultExt = "jpg"
-            .FileName = fNameGL & "." & .DefaultExt
+            .FileName = IO.Path.GetFileNameWithoutExtension(fNameGL) & "." & .DefaultExt
             If .ShowDialog() = Windows.Forms.DialogResult.Cancel Then
                 ' DoEvents lets the form repaint where the dialog was before subDelay shows its
                 ' message.

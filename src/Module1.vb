@@ -203,7 +203,7 @@ Module Module1
 
         ' Encoding.Default is the system ANSI code page, so the settings file must be saved in
         ' that encoding.
-        Dim sr As StreamReader = New StreamReader(FileDefS, System.Text.Encoding.Default)
+        Using sr As StreamReader = New StreamReader(FileDefS, System.Text.Encoding.Default)
 
         Do While sr.Peek() <> -1
             Dim readnow As String = sr.ReadLine
@@ -211,11 +211,11 @@ Module Module1
             Dim firstWd As String
 
 
-            ' Lines of 5 characters or fewer, and lines not starting with "#", are skipped. Only
-            ' the text before the first comma and the text between the first and second commas are
-            ' used, so a value containing a comma is cut at that comma.
+            ' Lines of 5 characters or fewer, and lines not starting with "#" or without a comma,
+            ' are skipped. Only the text before the first comma and the text between the first and
+            ' second commas are used, so a value containing a comma is cut at that comma.
             If readnow.Length > 5 Then
-                If Strings.Left(readnow, 1) = "#" Then
+                If Strings.Left(readnow, 1) = "#" And readnow.Contains(",") Then
                     wArray = readnow.Split(",")
                     wArray(1) = Trim(wArray(1))
                     firstWd = Trim(wArray(0))
@@ -306,6 +306,7 @@ Module Module1
         Loop
 
         sr.Close()
+        End Using
 
         ' defOK stays True only when all six R dimensions are at least 1. On the first load a
         ' missing key leaves 0, which makes defOK False.
@@ -350,7 +351,7 @@ Module Module1
                         .kakakuF = CInt(wArray(2))
                         .kakakuH = CInt(wArray(3))
                     End With
-                    cando += 1
+                    cando = Math.Max(cando, num + 1)
                 ElseIf Strings.Left(lineBuf, 1) = "t" Then
                     wArray = lineBuf.Split(",")
                     num = CInt(wArray(1))
@@ -359,8 +360,8 @@ Module Module1
                     defsGL.TkinGaku = CInt(wArray(2))
 
                 ElseIf Strings.Left(lineBuf, 1) = "e" Then
-                    ' The array is cut to cando entries, indices 0 to cando-1. For example, after
-                    ' three "f" rows numbered 0, 1 and 5, entry 5 is dropped.
+                    ' The array is cut after the highest-numbered row. For example, after three "f"
+                    ' rows numbered 0, 1 and 5, entries 0 to 5 stay and 2 to 4 are empty.
                     ReDim Preserve kakakuGL(cando - 1)
 
                 End If

@@ -259,6 +259,7 @@ Module Module2
             For retsu = 0 To .narabiSu - 1
 
                 If .narabiIDVol(retsu) = 0 Then
+                    .narabiIDVol2(retsu) = "0"
                     Select Case .narabiIDA(retsu)
                         Case "0"
                             .narabiIDVol(retsu) = kihonSqG(0).Tnobi
@@ -283,7 +284,6 @@ Module Module2
                             .narabiIDVol(retsu) = kihonSqG(9).Tnobi
                             .narabiIDVol2(retsu) = kihonSqG(9).Enobi
                     End Select
-                    .narabiIDVol2(retsu) = "0"
                 End If
 
             Next
@@ -1120,7 +1120,7 @@ Module Module2
 
                         linkL(j).ToshiNum = j
                         linkL(j).menBango = toshi
-                        linkL(j).masuSu = MenSiji
+                        linkL(j).masuSu = maPLL(toshi).retu(Horiz).narabiSu
                         linkL(j).retuBango = Horiz
                         linkL(j).cellBango = cell
                         linkL(j).strr = maPLL(toshi).retu(Horiz).narabiID

@@ -87,7 +87,7 @@ Partial Public Class Frmdtl
                             subj += 1
                         End If
                         If j = 1 Then
-                            mapped(i).narabiiSu = mapped(i).retu(j).narabiSu
+                            mapped(i).narabiiSu = mapOn(i).retu(j).narabiSu
                         End If
                     Next j
 
@@ -253,7 +253,7 @@ Partial Public Class Frmdtl
 
     ''' <summary>
     ''' The arrays are cloned, so later edits to nRetu leave oRetu alone. zaiBan, zaiBanA and zaiMei
-    ''' are copied only when nRetu already holds a value there; otherwise nRetu keeps Nothing.
+    ''' are copied only when oRetu holds a value there; otherwise nRetu keeps Nothing.
     ''' </summary>
     Private Sub retuDup(ByRef nRetu As retuM, _
                                   ByVal oRetu As retuM)
@@ -268,9 +268,9 @@ Partial Public Class Frmdtl
         nRetu.narabiRecta = CType(oRetu.narabiRecta.Clone(), Rectangle())
         nRetu.narabiSu = oRetu.narabiSu
         nRetu.Tnobi = CType(oRetu.Tnobi.Clone(), Single())
-        If IsNothing(nRetu.zaiBan) = False Then nRetu.zaiBan = oRetu.zaiBan
-        If IsNothing(nRetu.zaiBanA) = False Then nRetu.zaiBanA = CType(oRetu.zaiBanA.Clone(), Integer())
-        If IsNothing(nRetu.zaiMei) = False Then nRetu.zaiMei = CType(oRetu.zaiMei.Clone(), String)
+        If IsNothing(oRetu.zaiBan) = False Then nRetu.zaiBan = oRetu.zaiBan
+        If IsNothing(oRetu.zaiBanA) = False Then nRetu.zaiBanA = CType(oRetu.zaiBanA.Clone(), Integer())
+        If IsNothing(oRetu.zaiMei) = False Then nRetu.zaiMei = CType(oRetu.zaiMei.Clone(), String)
 
     End Sub
 
@@ -405,7 +405,7 @@ Partial Public Class Frmdtl
             .FileName = fNameGL
             .InitialDirectory = savePathG
             .DefaultExt = "qde"
-            .Filter = "kude files (*.qde)|*.qde|All files (*.*)|*.*" & """"
+            .Filter = "kude files (*.qde)|*.qde|All files (*.*)|*.*"
 
             If .ShowDialog() = Windows.Forms.DialogResult.Cancel Then Return 0
             nFFF = .FileName()

@@ -41,7 +41,8 @@ Public Class EditorTests
     <Fact>
     Public Sub Start_FromWallSizes_ComputesTheCellsAndRemaindersAndOpensAtThatSize()
         Dim top = InEditor(Sub(ed)
-                               Assert.Equal(13, mapGL(0).ichiToshiNum)
+                               ' 7 steps of depth give 7 * 2 + 1 faces, as a count of 7 does.
+                               Assert.Equal(15, mapGL(0).ichiToshiNum)
                                Assert.Equal(10, mapGL(1).retuSu)
                                Assert.Equal(9, mapGL(1).retu(1).narabiSu)
                            End Sub,
@@ -69,6 +70,9 @@ Public Class EditorTests
                      ' クリック位置: in the leftmost vertical row, the fifth cell is four pitches high.
                      Dim at = GetType(Frmdtl).GetMethod("subClickZahyo", Hidden).Invoke(ed, {LinkG, defsGL})
                      Assert.Equal(New Point(0, 4 * (defsGL.RcellHaba + defsGL.RkudeHaba)), at)
+                     ' A horizontal face's cell in the horizontal section counts its row's 5 cells.
+                     Click(ed, Array.FindIndex(LinkG, Function(l) l.GamenBetu = 3 AndAlso l.tateyoko = 2))
+                     Assert.Contains("セル / 5 ", ed.TextID.Text)
 
                      Key(ed, Keys.S)
                      Click(ed, cells(2))
@@ -133,6 +137,15 @@ Public Class EditorTests
                      Click(ed, Link(1, 1, 2, 0))
                      ed.ButSakujo.PerformClick()
                      Assert.Equal("000000", Row(1, 2))
+
+                     ' Erasing the cell before a half piece's end takes that end away too.
+                     Key(ed, Keys.Q)
+                     Click(ed, Link(1, 1, 1, 2))
+                     ed.ButHann.PerformClick()
+                     Key(ed, Keys.A)
+                     Click(ed, Link(1, 1, 1, 4))
+                     Key(ed, Keys.X)
+                     Assert.Equal("677800", Row(1, 1))
                  End Sub)
     End Sub
 
@@ -183,6 +196,10 @@ Public Class EditorTests
                          Assert.Equal({"30", "25"}, { .narabiIDVol(0), .narabiIDVol(5)})
                      End With
                      Assert.Equal("30", ed.ComBShi.Text)
+                     ' A length that is no number is refused and changes nothing.
+                     ed.ComBShi.Text = "abc"
+                     ed.ButNobiS.PerformClick()
+                     Assert.Equal(30.0F, mapGL(1).retu(1).Tnobi(0))
                  End Sub)
     End Sub
 
@@ -230,6 +247,10 @@ Public Class EditorTests
                      Dim before = ed.PictureBox1.Image
                      ed.ButGenjo.PerformClick()
                      Assert.NotSame(before, ed.PictureBox1.Image)
+                     ' An emptied pitch box is drawn with pitch 1.
+                     ed.TextHPitch.Text = ""
+                     ed.ButGenjo.PerformClick()
+                     Assert.Equal("1", ed.TextHPitch.Text)
                  End Sub)
     End Sub
 
@@ -274,6 +295,12 @@ Public Class EditorTests
                      Answer("OK")
                      ed.ButMenCopy.PerformClick()
                      Assert.Equal("12223", Row(4, 2))
+                     ' The copies keep their own ends: an extension set on face 1 leaves face 3 alone.
+                     Key(ed, Keys.Q)
+                     Click(ed, Link(1, 1, 1, 2))
+                     ed.ComBShi.Text = "30"
+                     ed.ButNobiS.PerformClick()
+                     Assert.Equal({30.0F, 0}, {mapGL(1).retu(1).Tnobi(0), mapGL(3).retu(1).Tnobi(0)})
                  End Sub)
     End Sub
 
@@ -354,6 +381,7 @@ Public Class EditorTests
                      Answer(file)
                      ed.ButLoad.PerformClick()
                      Assert.Equal(2, mapGL(1).tateyoko)
+                     Assert.EndsWith("|*.*", ed.OpenDlog1.Filter)
                      Assert.Equal({"1 2 3 3 2 1 1", "1 2 3 4 4 3 2 1 1", "1 2 3 4 5 5 4 3 2 1 1"}, Walk(ed))
                  End Sub)
         ' 読み出し on the main window opens the same design in the editor.
@@ -364,7 +392,14 @@ Public Class EditorTests
     Public Sub SavePicture_WritesTheDrawingAsAJpeg()
         Dim file = Work & "drawing.jpg"
         IO.File.Delete(file)
+        IO.File.Delete(Work & "picture.qde")
         InEditor(Sub(ed)
+                     ' After a design is saved, the picture is offered under its name without .qde.
+                     Answer(Work & "picture.qde")
+                     ed.ButSave.PerformClick()
+                     Answer("Cancel")
+                     ed.ButJpg.PerformClick()
+                     Assert.Equal("picture.jpg", Path.GetFileName(ed.SaveDlog1.FileName))
                      Answer(file)
                      ed.ButJpg.PerformClick()
                      Using saved = Image.FromFile(file)

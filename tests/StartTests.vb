@@ -11,6 +11,10 @@ Public Class StartTests
         ' The price rows run without a gap from 0 to the longest piece that the size limits allow.
         Assert.Equal(CInt(defsGL.MaxHaba \ defsGL.RcellHaba), kakakuGL.Length - 1)
         Assert.All(kakakuGL, Sub(t) Assert.Equal(Array.IndexOf(kakakuGL, t), t.Celsu))
+        ' Rows numbered from 1 keep the last one.
+        File.WriteAllLines(Work & "from1.csv", {"f,1,100,50", "f,2,200,100", "e,end"})
+        subLoadTanka(Work & "from1.csv")
+        Assert.Equal(200, kakakuGL(2).kakakuF)
         Dim top As New FormTop
         top.Show()
         Assert.Equal(CDec(defsGL.tobiT), top.NuUpDT.Value)

@@ -87,6 +87,11 @@ Public Class TallyTests
                      Assert.Equal(19, lines.Length)
                      Assert.Equal("1, 1面縦1列,F,4,20,20,435,縦,550,", lines(1))
                      Assert.Equal({"1,F,4,20,20,435,6,3300", "2,F,3,20,20,340,6,2700", ",,,,合計,12"}, lines.Skip(16))
+                     ' As for a user, the window is drawn again where the CSV's message stood.
+                     For wait = 1 To 10
+                         Threading.Thread.Sleep(50)
+                         Application.DoEvents()
+                     Next
 
                      Answer(shot)
                      g.ButShot.PerformClick()
@@ -129,6 +134,29 @@ Public Class TallyTests
                      Assert.Contains("全体寸法", drawing)
                      ' The caption "←　側面図　↓上面図　↑正面図", which pdftotext breaks into lines.
                      Assert.All({"側面図", "上面図", "正面図"}, Sub(w) Assert.Contains(w, drawing))
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub OwnerData_SavesAClearedCellIntoTheSettingsAndKeepsTheRowsInPlace()
+        Dim defs = Work & "kude.def"
+        InEditor(Sub(ed)
+                     File.Copy(Src & "kude.def", defs, True)
+                     fileDefG = defs
+                     ed.CommentIn()
+                     Dim g = Application.OpenForms.OfType(Of FGrid)().Single(Function(f) f.Visible)
+                     ' Delete on a selected row leaves it, as the keys are saved by their rows.
+                     g.DataGV2.CurrentCell = g.DataGV2.Item(0, 1)
+                     g.DataGV2.Rows(1).Selected = True
+                     GetType(DataGridView).GetMethod("ProcessDeleteKey", Hidden).Invoke(g.DataGV2, {Keys.Delete})
+                     g.DataGV2.Item(1, 4).Value = DBNull.Value
+                     g.chkToroku.Checked = True
+                     g.ButcClose.PerformClick()
+                     ' Mono keeps the window while the editor is modal.
+                     g.Dispose()
+                     Dim lines = File.ReadAllLines(defs)
+                     Assert.Equal(File.ReadAllLines(Src & "kude.def").Length, lines.Length)
+                     Assert.Equal({"#Own,サンプル工務店,所有者", "#Fax,,ファックス番号"}, {lines(1), lines(4)})
                  End Sub)
     End Sub
 
