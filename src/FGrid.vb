@@ -88,7 +88,9 @@ Public Class FGrid
         Dim kmen As Bitmap
         Dim fnn As String
         kmen = New Bitmap(Me.Width, Me.Height)
-        Graphics.FromImage(kmen).CopyFromScreen(Panel2.PointToScreen(Point.Empty), Point.Empty, Panel2.Size)
+        Using copier As Graphics = Graphics.FromImage(kmen)
+            copier.CopyFromScreen(Panel2.PointToScreen(Point.Empty), Point.Empty, Panel2.Size)
+        End Using
 
         subDelay(1, 1, "画像を、jpg　で保存します。")
         With SaveDialog1
