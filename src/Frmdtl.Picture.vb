@@ -337,20 +337,20 @@ Partial Public Class Frmdtl
 
                             Call LinkCLR()
                             Select Case LinkG(selectNumG).GamenBetu
-                                Case EnumGamen.mladns       '選択された画面の種類
-                                    If LinkG(selectNumG).GamenBetu = EnumGamen.mladns Then hanteiA = True
+                                Case EnumGamen.Men       '選択された画面の種類
+                                    If LinkG(selectNumG).GamenBetu = EnumGamen.Men Then hanteiA = True
                                     If LinkG(aida1G).retuBango = LinkG(aida2G).retuBango Then hanteiU = True
                                     If LinkG(aida1G).tateyoko = LinkG(aida2G).tateyoko Then hanteiB = True
 
-                                Case EnumGamen.bnwbns       '選択された画面の種類
-                                    If LinkG(selectNumG).tateyoko = EnumTateyoko.kStcU Then hanteiA = True
+                                Case EnumGamen.Tate       '選択された画面の種類
+                                    If LinkG(selectNumG).tateyoko = EnumTateyoko.Tate Then hanteiA = True
                                     If LinkG(aida1G).menBango = LinkG(aida2G).menBango Then hanteiU = True
-                                    If LinkG(aida1G).tateyoko = EnumTateyoko.kStcU And LinkG(aida2G).tateyoko = EnumTateyoko.kStcU Then hanteiB = True
+                                    If LinkG(aida1G).tateyoko = EnumTateyoko.Tate And LinkG(aida2G).tateyoko = EnumTateyoko.Tate Then hanteiB = True
 
-                                Case EnumGamen.vlrlns       '選択された画面の種類
-                                    If LinkG(selectNumG).tateyoko = EnumTateyoko.hStcU Then hanteiA = True
+                                Case EnumGamen.Horiz       '選択された画面の種類
+                                    If LinkG(selectNumG).tateyoko = EnumTateyoko.Yoko Then hanteiA = True
                                     If LinkG(aida1G).menBango = LinkG(aida2G).menBango Then hanteiU = True
-                                    If LinkG(aida1G).tateyoko = EnumTateyoko.hStcU And LinkG(aida2G).tateyoko = EnumTateyoko.hStcU Then hanteiB = True
+                                    If LinkG(aida1G).tateyoko = EnumTateyoko.Yoko And LinkG(aida2G).tateyoko = EnumTateyoko.Yoko Then hanteiB = True
                             End Select
 
                             ' A range fill needs all three checks to pass, and then every index

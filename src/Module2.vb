@@ -87,20 +87,21 @@ Module Module2
 
     End Structure
     ''' <summary>
-    ''' Values of linkMM.GamenBetu: 0 none, 1 plan view, 2 vertical view, 3 horizontal view.
+    ''' Values of linkMM.GamenBetu: 0 none, 1 the faces' plan view (subSelect), 2 the vertical
+    ''' section (subSelTate), 3 the horizontal section (subSelHoriz).
     ''' </summary>
     Public Enum EnumGamen
         error0 = 0
-        mladns = 1
-        bnwbns = 2
-        vlrlns = 3
+        Men = 1
+        Tate = 2
+        Horiz = 3
     End Enum
     ''' <summary>
     ''' Values of tateyoko: 1 縦, 2 横.
     ''' </summary>
     Public Enum EnumTateyoko
-        kStcU = 1
-        hStcU = 2
+        Tate = 1
+        Yoko = 2
     End Enum
     ''' <summary>
     ''' Screen mapping: ex and ey scale, ofsX and ofsY shift, and h is the height that Y is flipped
