@@ -342,7 +342,7 @@ Partial Public Class Frmdtl
         If defsGL.jobOK = False Then Exit Sub
         If selectNumG = 0 Then Exit Sub
         '--------------------------------------------------
-        If LinkG(selectNumG).tateyoko = 1 Then
+        If LinkG(selectNumG).tateyoko = EnumTateyoko.Tate Then
             ' End rows, number 1 and size minus 1, cannot be added or removed. The limit is the
             ' horizontal count when tateyoko is 1 and the vertical count otherwise.
             If LinkG(selectNumG).retuBango = 1 Or LinkG(selectNumG).retuBango = zentaiGL.sizeYokosu - 1 Then
@@ -379,7 +379,7 @@ Partial Public Class Frmdtl
         For Each sunpoTemp In mapGL
             ' When several faces share a direction, the last one with a positive retuSu sets the
             ' count. These counts bound the row and horizontal buttons.
-            If sunpoTemp.tateyoko = 1 Then
+            If sunpoTemp.tateyoko = EnumTateyoko.Tate Then
                 If sunpoTemp.retuSu > 0 Then
                     zentaiGL.sizeYokosu = sunpoTemp.retuSu + 1
                     mapGL(0).ichiTateNum = sunpoTemp.retuSu
@@ -415,7 +415,7 @@ Partial Public Class Frmdtl
 		zentaiGL.sizeMenSu = mapGL.Length - 1
 		mapGL(0).ichiMene = mapGL.Length - 1
 		For Each sunpoTem As mapM In mapGL
-			If sunpoTem.tateyoko = 1 Then
+			If sunpoTem.tateyoko = EnumTateyoko.Tate Then
 				If sunpoTem.retuSu > 0 Then
 					zentaiGL.sizeYokosu = sunpoTem.retuSu + 1
 					mapGL(0).ichiTateNum = sunpoTem.retuSu

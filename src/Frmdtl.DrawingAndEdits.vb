@@ -259,7 +259,7 @@ Partial Public Class Frmdtl
             tateyoko = LLink(selectNumG).tateyoko
             cellN = LLink(selectNumG).cellBango
             retuN = LLink(selectNumG).retuBango
-            If tateyoko = 2 Then
+            If tateyoko = EnumTateyoko.Yoko Then
                 ichiX = cellN
                 ichiY = retuN - 1
             Else

@@ -494,7 +494,7 @@ Partial Public Class Frmdtl
             For jx = 0 To LinkG.Length - 1
                 ' This selects links with zokuse > 0, GamenBetu 1 and tateyoko 2. The other three
                 ' variants differ only in these two values: Yoko 1/1, Tate2 2/1, Yoko2 3/2.
-                If LinkG(jx).zokuse > 0 And LinkG(jx).GamenBetu = 1 And LinkG(jx).tateyoko = 2 Then '上面
+                If LinkG(jx).zokuse > 0 And LinkG(jx).GamenBetu = EnumGamen.Men And LinkG(jx).tateyoko = EnumTateyoko.Yoko Then '上面
                     clickedd(jx) = True
 
                 End If
@@ -517,7 +517,7 @@ Partial Public Class Frmdtl
             RadHukuHon.Checked = True
             LinkCLR()
             For jx = 0 To LinkG.Length - 1
-                If LinkG(jx).zokuse > 0 And LinkG(jx).GamenBetu = 1 And LinkG(jx).tateyoko = 1 Then
+                If LinkG(jx).zokuse > 0 And LinkG(jx).GamenBetu = EnumGamen.Men And LinkG(jx).tateyoko = EnumTateyoko.Tate Then
 
                     clickedd(jx) = True
 
@@ -541,7 +541,7 @@ Partial Public Class Frmdtl
             RadHukuHon.Checked = True
             LinkCLR()
             For jx = 0 To LinkG.Length - 1
-                If LinkG(jx).zokuse > 0 And LinkG(jx).GamenBetu = 2 And LinkG(jx).tateyoko = 1 Then
+                If LinkG(jx).zokuse > 0 And LinkG(jx).GamenBetu = EnumGamen.Tate And LinkG(jx).tateyoko = EnumTateyoko.Tate Then
                     clickedd(jx) = True
                 End If
             Next
@@ -560,7 +560,7 @@ Partial Public Class Frmdtl
             RadHukuHon.Checked = True
             LinkCLR()
             For jx = 0 To LinkG.Length - 1
-                If LinkG(jx).zokuse > 0 And LinkG(jx).GamenBetu = 3 And LinkG(jx).tateyoko = 2 Then
+                If LinkG(jx).zokuse > 0 And LinkG(jx).GamenBetu = EnumGamen.Horiz And LinkG(jx).tateyoko = EnumTateyoko.Yoko Then
 
                     clickedd(jx) = True
 

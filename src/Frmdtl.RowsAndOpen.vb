@@ -24,13 +24,13 @@ Partial Public Class Frmdtl
         Dim tateyokoU As Integer = linkOn(selNum).tateyoko
 
         Dim n As Integer = 0
-        If LinkG(selectNumG).GamenBetu = 2 Then
+        If LinkG(selectNumG).GamenBetu = EnumGamen.Tate Then
             subDecrese = mapOn
 
             Exit Function
         End If
         Dim hayari As Integer
-        If tateyokoU = 1 Then
+        If tateyokoU = EnumTateyoko.Tate Then
             hayari = 2
         Else
             hayari = 3
@@ -41,8 +41,8 @@ Partial Public Class Frmdtl
             subDecrese = mapOn
             Exit Function
         End If
-        If LinkG(selectNumG).GamenBetu <> 2 Then
-            If tateyokoU = 1 Then
+        If LinkG(selectNumG).GamenBetu <> EnumGamen.Tate Then
+            If tateyokoU = EnumTateyoko.Tate Then
                 zentaiGL.sizeYokosu -= 1
             Else
                 zentaiGL.sizeTatesu -= 1
@@ -150,12 +150,12 @@ Partial Public Class Frmdtl
         Dim tateyokoU As Integer = linkOn(selNum).tateyoko
 
         Dim n As Integer = 0
-        If LinkG(selectNumG).GamenBetu = 2 Then
+        If LinkG(selectNumG).GamenBetu = EnumGamen.Tate Then
             subIncrese = mapOn
             Exit Function
         End If
         Dim hayari As Integer
-        If tateyokoU = 1 Then
+        If tateyokoU = EnumTateyoko.Tate Then
             hayari = 2
         Else
             hayari = 3
@@ -165,8 +165,8 @@ Partial Public Class Frmdtl
             subIncrese = mapOn
             Exit Function
         End If
-        If LinkG(selectNumG).GamenBetu <> 2 Then
-            If tateyokoU = 1 Then
+        If LinkG(selectNumG).GamenBetu <> EnumGamen.Tate Then
+            If tateyokoU = EnumTateyoko.Tate Then
                 zentaiGL.sizeYokosu += 1
                 mapGL(0).ichiTateNum = zentaiGL.sizeYokosu
             Else
@@ -459,7 +459,7 @@ Partial Public Class Frmdtl
                         .narabiiSu = .MasuSu
                         ' Each panel overwrites the count that record 0 set for its direction, so
                         ' the last panel of each direction decides the count.
-                        If .tateyoko = 1 Then
+                        If .tateyoko = EnumTateyoko.Tate Then
                             zentaiGL.sizeYokosu = .retuSu + 1
                         Else
                             zentaiGL.sizeTatesu = .retuSu + 1

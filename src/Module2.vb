@@ -191,13 +191,13 @@ Module Module2
                     .retuSu = zentaiL.sizeYokosu - 1
                     .MasuSu = zentaiL.sizeTatesu
                     .narabiiSu = zentaiL.sizeTatesu
-                    .tateyoko = 1
+                    .tateyoko = EnumTateyoko.Tate
                     subsetgyou = defsGL.tobiT
                 Else
                     .retuSu = zentaiL.sizeTatesu - 1
                     .MasuSu = zentaiL.sizeYokosu
                     .narabiiSu = zentaiL.sizeTatesu
-                    .tateyoko = 2
+                    .tateyoko = EnumTateyoko.Yoko
                     subsetgyou = defsGL.tobiY
                 End If
 
@@ -720,7 +720,7 @@ Module Module2
             With maPLL(mensu)
 
                 For retsu = 1 To .retuSu
-                    If .tateyoko = 1 Then
+                    If .tateyoko = EnumTateyoko.Tate Then
                         If retsu = 1 Then
                             drawP.X = defsGL.DcellHaba
                             drawP.Y = defsGL.DcellHaba + defsGL.DtanbNobi / 2
@@ -749,7 +749,7 @@ Module Module2
                     For cell = 0 To maPLL(mensu).retu(retsu).narabiLength - 1
                         hantei = maPLL(mensu).retu(retsu).narabiIDA(cell).ToString
 
-                        If .tateyoko = 1 Then
+                        If .tateyoko = EnumTateyoko.Tate Then
                             ' Vertical faces lay their cells downward, so the template's width and
                             ' height swap. Thickness is drawn 1.5 times larger.
                             rectHima(j).Width = 1.5 * kihonSQ(hantei).rectReal.Height
@@ -799,7 +799,7 @@ Module Module2
                         linkL(j).strr = maPLL(mensu).retu(retsu).narabiID
 
                         linkL(j).tateyoko = maPLL(mensu).tateyoko
-                        linkL(j).GamenBetu = 1
+                        linkL(j).GamenBetu = EnumGamen.Men
                         linkL(j).zokuse = hantei
 
                         linkL(j).hanwari = kihonSQ(hantei).Hanwari
@@ -848,7 +848,7 @@ Module Module2
 
         For toshi = 1 To zentaiGL.sizeMenSu
             With maPLL(toshi)
-                If .tateyoko = 1 Then
+                If .tateyoko = EnumTateyoko.Tate Then
                     DrawP.X = -(defsGL.DzaiHaba / 1 * toshi) - 100
                     DrawP.Y = defsGL.DtanbNobi * 0.8
 
@@ -878,7 +878,7 @@ Module Module2
                         linkL(j).cellBango = cell
                         linkL(j).strr = maPLL(toshi).retu(RetuSiji).narabiID
                         linkL(j).tateyoko = maPLL(toshi).tateyoko
-                        linkL(j).GamenBetu = 2
+                        linkL(j).GamenBetu = EnumGamen.Tate
                         linkL(j).zokuse = hantei
                         linkL(j).hanwari = kihonSQ(hantei).Hanwari
 
@@ -934,7 +934,7 @@ Module Module2
                         linkL(j).retuBango = cell
                         linkL(j).cellBango = MenSiji - 1
                         linkL(j).strr = maPLL(toshi).retu(cell).narabiID
-                        linkL(j).GamenBetu = 2
+                        linkL(j).GamenBetu = EnumGamen.Tate
                         linkL(j).tateyoko = maPLL(toshi).tateyoko
                         linkL(j).zokuse = hantei
 
@@ -1028,7 +1028,7 @@ Module Module2
         '横入力
         For toshi = 1 To zentaiGL.sizeMenSu
             With maPLL(toshi)
-                If .tateyoko = 1 Then
+                If .tateyoko = EnumTateyoko.Tate Then
                     DrawP.X = defsGL.DzaiHaba + 100
                     DrawP.Y = -defsGL.DzaiHaba * 1 - 200
                     x = defsGL.DcellHaba
@@ -1080,7 +1080,7 @@ Module Module2
                             linkL(j).strr = .retu(cell).narabiIDA(siji - 2)
 
                             linkL(j).tateyoko = maPLL(toshi).tateyoko
-                            linkL(j).GamenBetu = 3
+                            linkL(j).GamenBetu = EnumGamen.Horiz
                             linkL(j).zokuse = hantei
 
                             linkL(j).hanwari = kihonSQ(hantei).Hanwari
@@ -1125,7 +1125,7 @@ Module Module2
                         linkL(j).retuBango = Horiz
                         linkL(j).cellBango = cell
                         linkL(j).strr = maPLL(toshi).retu(Horiz).narabiID
-                        linkL(j).GamenBetu = 3
+                        linkL(j).GamenBetu = EnumGamen.Horiz
                         linkL(j).tateyoko = maPLL(toshi).tateyoko
                         linkL(j).zokuse = hantei
 

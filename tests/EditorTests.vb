@@ -71,7 +71,7 @@ Public Class EditorTests
                      Dim at = GetType(Frmdtl).GetMethod("subClickZahyo", Hidden).Invoke(ed, {LinkG, defsGL})
                      Assert.Equal(New Point(0, 4 * (defsGL.RcellHaba + defsGL.RkudeHaba)), at)
                      ' A horizontal face's cell in the horizontal section counts its row's 5 cells.
-                     Click(ed, Array.FindIndex(LinkG, Function(l) l.GamenBetu = 3 AndAlso l.tateyoko = 2))
+                     Click(ed, Array.FindIndex(LinkG, Function(l) l.GamenBetu = EnumGamen.Horiz AndAlso l.tateyoko = EnumTateyoko.Yoko))
                      Assert.Contains("セル / 5 ", ed.TextID.Text)
 
                      Key(ed, Keys.S)
