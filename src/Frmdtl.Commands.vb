@@ -312,7 +312,7 @@ Partial Public Class Frmdtl
                         If retu2Nayo.narabiIDA(retu2Nayo.narabiSu - 1) = "2"c Then retu2Nayo.narabiIDA(retu2Nayo.narabiSu - 1) = "3"c : retu2Nayo.narabiIDVol(retu2Nayo.narabiSu - 1) = defsGL.RtanNobi
                         ' narabiID is rebuilt from the char array so the string and the array
                         ' agree before the row is stored.
-                        retu2Nayo.narabiID = (New String(retu2Nayo.narabiIDA)).Clone
+                        retu2Nayo.narabiID = New String(retu2Nayo.narabiIDA)
 
                         '-------------------------
                         mapGL(wa).retu(retuBan) = retu2Nayo
@@ -569,8 +569,8 @@ Partial Public Class Frmdtl
             TextScalX.Text = (.w * 50 / (ss * 1.3)).ToString("0.0")
             TextScalY.Text = (.h * 70 / (ss * 1.3)).ToString("0.0")
 
-            TextIdoX.Text = CStr(800)
-            TextIdoY.Text = CStr(800)
+            TextIdoX.Text = "800"
+            TextIdoY.Text = "800"
             TextPosX.Text = CStr(CInt(600 / ss))
             TextPosY.Text = CStr(CInt(2000 / ss))
             ' The floor keeps both scales positive, so the plot factors never reach zero.

@@ -291,12 +291,12 @@ Partial Public Class Frmdtl
         Dim i As Int32
         For i = 0 To retuOn.narabiLength - 1
             retuOn.narabiIDA(i) = "0"
-            retuOn.Tnobi(i) = "0"
-            retuOn.Enobi(i) = "0"
+            retuOn.Tnobi(i) = 0
+            retuOn.Enobi(i) = 0
             retuOn.narabiIDVol(i) = "0"
         Next i
         ' Rebuilt from the array so narabiID matches the zeroed positions.
-        retuOn.narabiID = New String(retuOn.narabiIDA).Clone
+        retuOn.narabiID = New String(retuOn.narabiIDA)
 
         Return retuOn
     End Function
@@ -317,8 +317,8 @@ Partial Public Class Frmdtl
                 retuOn.Enobi(i) = defsGL.RtanNobi
                 retuOn.narabiIDVol(i) = defsGL.RtanNobi
             Else
-                retuOn.Tnobi(i) = "0"
-                retuOn.Enobi(i) = "0"
+                retuOn.Tnobi(i) = 0
+                retuOn.Enobi(i) = 0
                 retuOn.narabiIDVol(i) = defsGL.RcellHaba
             End If
 
@@ -374,7 +374,7 @@ Partial Public Class Frmdtl
                 End If
 
                 ' Rebuilds the string from the char array so narabiID and narabiIDA agree.
-                mapOn(i).retu(retuB).narabiID = New String(mapOn(i).retu(retuB).narabiIDA).Clone
+                mapOn(i).retu(retuB).narabiID = New String(mapOn(i).retu(retuB).narabiIDA)
             End If
         Next
         Return mapOn
@@ -397,7 +397,7 @@ Partial Public Class Frmdtl
                 mapOn(i).retu(retuB).Enobi = mapOn(menB).retu(retuB).Enobi.Clone
                 mapOn(i).retu(retuB).narabiIDVol = mapOn(menB).retu(retuB).narabiIDVol.Clone
                 mapOn(i).retu(retuB).narabiIDVol2 = mapOn(menB).retu(retuB).narabiIDVol2.Clone
-                mapOn(i).retu(retuB).narabiID = New String(mapOn(i).retu(retuB).narabiIDA).Clone
+                mapOn(i).retu(retuB).narabiID = New String(mapOn(i).retu(retuB).narabiIDA)
             End If
         Next
         Return mapOn

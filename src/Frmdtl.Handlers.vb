@@ -221,7 +221,7 @@ Partial Public Class Frmdtl
                     ' narabiID is rebuilt from the edited char array so that the string and the
                     ' array agree. subSaveFile writes narabiID, not narabiIDA, so without this
                     ' step the old pattern would be saved.
-                    backRetu.narabiID = New String(backRetu.narabiIDA).Clone
+                    backRetu.narabiID = New String(backRetu.narabiIDA)
                     mapGL(M).retu(N) = backRetu
 
                 End If

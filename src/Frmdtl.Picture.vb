@@ -251,10 +251,10 @@ Partial Public Class Frmdtl
             If ((-defsGL.DcellHaba * 2) < CType(inTxt, Single)) And (CType(inTxt, Single) < (defsGL.DcellHaba * 2)) Then
                 Tnobi = CType(inTxt, Single)
             Else
-                Tnobi = CInt(-1)
+                Tnobi = -1
             End If
         Else
-            Tnobi = CInt(-1)
+            Tnobi = -1
         End If
         Return Tnobi
     End Function

@@ -114,8 +114,8 @@ Partial Public Class Frmdtl
                                     mapped(i).retu(j).narabiIDA(subi) = mapOn(i).retu(j).narabiIDA(k)
                                     mapped(i).retu(j).Tnobi(subi) = mapOn(i).retu(j).Tnobi(k)
                                     mapped(i).retu(j).Enobi(subi) = mapOn(i).retu(j).Enobi(k)
-                                    mapped(i).retu(j).narabiIDVol(subi) = CType(mapOn(i).retu(j).narabiIDVol(k).Clone(), String)
-                                    mapped(i).retu(j).narabiIDVol2(subi) = CType(mapOn(i).retu(j).narabiIDVol2(k).Clone(), String)
+                                    mapped(i).retu(j).narabiIDVol(subi) = mapOn(i).retu(j).narabiIDVol(k)
+                                    mapped(i).retu(j).narabiIDVol2(subi) = mapOn(i).retu(j).narabiIDVol2(k)
                                     subi += 1
                                 End If
                             End If
@@ -124,7 +124,7 @@ Partial Public Class Frmdtl
                         ' The neighbours around the removed cell get new codes, and then narabiID
                         ' is rebuilt so the string matches the char array.
                         mapped(i).retu(j) = subchkRetu(mapped(i).retu(j), 1)
-                        mapped(i).retu(j).narabiID = CType(New String(mapped(i).retu(j).narabiIDA).Clone(), String)
+                        mapped(i).retu(j).narabiID = New String(mapped(i).retu(j).narabiIDA)
                     Next j
                 End If
             Next i
@@ -227,15 +227,15 @@ Partial Public Class Frmdtl
                         mapped(i).retu(j).narabiIDA(subi) = mapOn(i).retu(j).narabiIDA(k)
                         mapped(i).retu(j).Tnobi(subi) = mapOn(i).retu(j).Tnobi(k)
                         mapped(i).retu(j).Enobi(subi) = mapOn(i).retu(j).Enobi(k)
-                        mapped(i).retu(j).narabiIDVol(subi) = CStr(mapOn(i).retu(j).narabiIDVol(k).Clone())
-                        mapped(i).retu(j).narabiIDVol2(subi) = CStr(mapOn(i).retu(j).narabiIDVol2(k).Clone())
+                        mapped(i).retu(j).narabiIDVol(subi) = mapOn(i).retu(j).narabiIDVol(k)
+                        mapped(i).retu(j).narabiIDVol2(subi) = mapOn(i).retu(j).narabiIDVol2(k)
                         subi += 1
                         If retuU = k Then
                             mapped(i).retu(j).narabiIDA(subi) = mapOn(i).retu(j).narabiIDA(k)
                             mapped(i).retu(j).Tnobi(subi) = mapOn(i).retu(j).Tnobi(k)
                             mapped(i).retu(j).Enobi(subi) = mapOn(i).retu(j).Enobi(k)
-                            mapped(i).retu(j).narabiIDVol(subi) = CStr(mapOn(i).retu(j).narabiIDVol(k).Clone())
-                            mapped(i).retu(j).narabiIDVol2(subi) = CStr(mapOn(i).retu(j).narabiIDVol2(k).Clone())
+                            mapped(i).retu(j).narabiIDVol(subi) = mapOn(i).retu(j).narabiIDVol(k)
+                            mapped(i).retu(j).narabiIDVol2(subi) = mapOn(i).retu(j).narabiIDVol2(k)
 
                             subi += 1
                         End If
@@ -244,7 +244,7 @@ Partial Public Class Frmdtl
                     ' The repeated cell changes its neighbours, so the codes and lengths are
                     ' re-derived before narabiID is rebuilt.
                     mapped(i).retu(j) = subchkRetu(mapped(i).retu(j), 1)
-                    mapped(i).retu(j).narabiID = CType(New String(mapped(i).retu(j).narabiIDA).Clone(), String)
+                    mapped(i).retu(j).narabiID = New String(mapped(i).retu(j).narabiIDA)
                 Next j
             End If
         Next i
@@ -260,7 +260,7 @@ Partial Public Class Frmdtl
 
         nRetu.Enobi = CType(oRetu.Enobi.Clone(), Single())
         nRetu.Gaku = oRetu.Gaku
-        nRetu.narabiID = CType(oRetu.narabiID.Clone(), String)
+        nRetu.narabiID = oRetu.narabiID
         nRetu.narabiIDA = CType(oRetu.narabiIDA.Clone(), Char())
         nRetu.narabiIDVol = CType(oRetu.narabiIDVol.Clone(), String())
         nRetu.narabiIDVol2 = CType(oRetu.narabiIDVol2.Clone(), String())
@@ -270,7 +270,7 @@ Partial Public Class Frmdtl
         nRetu.Tnobi = CType(oRetu.Tnobi.Clone(), Single())
         If IsNothing(oRetu.zaiBan) = False Then nRetu.zaiBan = oRetu.zaiBan
         If IsNothing(oRetu.zaiBanA) = False Then nRetu.zaiBanA = CType(oRetu.zaiBanA.Clone(), Integer())
-        If IsNothing(oRetu.zaiMei) = False Then nRetu.zaiMei = CType(oRetu.zaiMei.Clone(), String)
+        If IsNothing(oRetu.zaiMei) = False Then nRetu.zaiMei = oRetu.zaiMei
 
     End Sub
 
@@ -288,71 +288,71 @@ Partial Public Class Frmdtl
 
             If i > 0 Then
                 ' A cell coded 0 turns a left neighbour of 2, 4, 6 or 9 into 3.
-                If CType(nara.narabiIDA(i), String) = "0" Then
+                If nara.narabiIDA(i) = "0"c Then
                     Select Case nara.narabiIDA(i - 1)
-                        Case CType("2", Char)
-                            nara.narabiIDA(i - 1) = CType("3", Char)
-                        Case CType("4", Char)
-                            nara.narabiIDA(i - 1) = CType("3", Char)
-                        Case CType("6", Char)
-                            nara.narabiIDA(i - 1) = CType("3", Char)
-                        Case CType("9", Char)
-                            nara.narabiIDA(i - 1) = CType("3", Char)
+                        Case "2"c
+                            nara.narabiIDA(i - 1) = "3"c
+                        Case "4"c
+                            nara.narabiIDA(i - 1) = "3"c
+                        Case "6"c
+                            nara.narabiIDA(i - 1) = "3"c
+                        Case "9"c
+                            nara.narabiIDA(i - 1) = "3"c
 
 
                     End Select
                 End If
-                If CType(nara.narabiIDA(i), String) = "2" Then
-                    If CType(nara.narabiIDA(i - 1), String) = "0" Then nara.narabiIDA(i) = CType("1", Char)
+                If nara.narabiIDA(i) = "2"c Then
+                    If nara.narabiIDA(i - 1) = "0"c Then nara.narabiIDA(i) = "1"c
                 End If
-                If CType(nara.narabiIDA(i), String) = "1" Then
-                    If CType(nara.narabiIDA(i - 1), String) = "1" Then nara.narabiIDA(i) = CType("2", Char)
+                If nara.narabiIDA(i) = "1"c Then
+                    If nara.narabiIDA(i - 1) = "1"c Then nara.narabiIDA(i) = "2"c
                 End If
-                If CType(nara.narabiIDA(i), String) = "3" Then
-                    If CType(nara.narabiIDA(i - 1), String) = "3" Then nara.narabiIDA(1) = CType("2", Char)
+                If nara.narabiIDA(i) = "3"c Then
+                    If nara.narabiIDA(i - 1) = "3"c Then nara.narabiIDA(1) = "2"c
                 End If
-                If CType(nara.narabiIDA(i), String) = "7" Then
-                    If CType(nara.narabiIDA(i - 1), String) = "0" Then nara.narabiIDA(i) = CType("6", Char)
+                If nara.narabiIDA(i) = "7"c Then
+                    If nara.narabiIDA(i - 1) = "0"c Then nara.narabiIDA(i) = "6"c
                 End If
-                If CType(nara.narabiIDA(i), String) = "6" Then
-                    If CType(nara.narabiIDA(i - 1), String) = "6" Then nara.narabiIDA(i) = CType("7", Char)
+                If nara.narabiIDA(i) = "6"c Then
+                    If nara.narabiIDA(i - 1) = "6"c Then nara.narabiIDA(i) = "7"c
                 End If
-                If CType(nara.narabiIDA(i), String) = "8" Then
-                    If CType(nara.narabiIDA(i - 1), String) = "8" Then nara.narabiIDA(i - 1) = CType("7", Char)
+                If nara.narabiIDA(i) = "8"c Then
+                    If nara.narabiIDA(i - 1) = "8"c Then nara.narabiIDA(i - 1) = "7"c
                 End If
             End If
 
             If i < nara.narabiIDA.Length - 1 Then
 
                 ' A cell coded 0 turns a right neighbour of 2 or 4 into 1, and of 7 or 9 into 6.
-                If CType(nara.narabiIDA(i), String) = "0" Then
+                If nara.narabiIDA(i) = "0"c Then
                     Select Case nara.narabiIDA(i + 1)
-                        Case CType("2", Char)
-                            nara.narabiIDA(i + 1) = CType("1", Char)
-                        Case CType("4", Char)
-                            nara.narabiIDA(i + 1) = CType("1", Char)
-                        Case CType("7", Char)
-                            nara.narabiIDA(i + 1) = CType("6", Char)
-                        Case CType("9", Char)
-                            nara.narabiIDA(i + 1) = CType("6", Char)
+                        Case "2"c
+                            nara.narabiIDA(i + 1) = "1"c
+                        Case "4"c
+                            nara.narabiIDA(i + 1) = "1"c
+                        Case "7"c
+                            nara.narabiIDA(i + 1) = "6"c
+                        Case "9"c
+                            nara.narabiIDA(i + 1) = "6"c
 
 
                     End Select
                     End If
-                If CType(nara.narabiIDA(i), String) = "2" Then
-                    If CType(nara.narabiIDA(i + 1), String) = "0" Then nara.narabiIDA(i) = CType("3", Char)
+                If nara.narabiIDA(i) = "2"c Then
+                    If nara.narabiIDA(i + 1) = "0"c Then nara.narabiIDA(i) = "3"c
                 End If
-                If CType(nara.narabiIDA(i), String) = "1" Then
-                    If CType(nara.narabiIDA(i + 1), String) = "1" Then nara.narabiIDA(i + 1) = CType("2", Char)
+                If nara.narabiIDA(i) = "1"c Then
+                    If nara.narabiIDA(i + 1) = "1"c Then nara.narabiIDA(i + 1) = "2"c
                 End If
-                If CType(nara.narabiIDA(i), String) = "3" Then
-                    If CType(nara.narabiIDA(i + 1), String) = "3" Then nara.narabiIDA(i) = CType("2", Char)
+                If nara.narabiIDA(i) = "3"c Then
+                    If nara.narabiIDA(i + 1) = "3"c Then nara.narabiIDA(i) = "2"c
                 End If
-                If CType(nara.narabiIDA(i), String) = "6" Then
-                    If CType(nara.narabiIDA(i + 1), String) = "6" Then nara.narabiIDA(i) = CType("7", Char)
+                If nara.narabiIDA(i) = "6"c Then
+                    If nara.narabiIDA(i + 1) = "6"c Then nara.narabiIDA(i) = "7"c
                 End If
-                If CType(nara.narabiIDA(i), String) = "8" Then
-                    If CType(nara.narabiIDA(i + 1), String) = "8" Then nara.narabiIDA(i) = CType("7", Char)
+                If nara.narabiIDA(i) = "8"c Then
+                    If nara.narabiIDA(i + 1) = "8"c Then nara.narabiIDA(i) = "7"c
 
                 End If
             End If
@@ -364,12 +364,12 @@ Partial Public Class Frmdtl
 
             Select Case nara.narabiIDA(i)
 
-                Case CType("0", Char)
+                Case "0"c
                     nara.narabiIDVol(i) = kihonSqG(0).Tnobi.ToString()
-                Case CType("1", Char), CType("3", Char), CType("6", Char), CType("8", Char)
+                Case "1"c, "3"c, "6"c, "8"c
                     nara.narabiIDVol(i) = kihonSqG(1).Tnobi.ToString()
 
-                Case CType("2", Char), CType("7", Char)
+                Case "2"c, "7"c
                     nara.narabiIDVol(i) = kihonSqG(2).Tnobi.ToString()
 
                 Case Else
