@@ -83,7 +83,7 @@ Public Class FormTop
             .ShowDialog()
         End With
     End Sub
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles ButClose.Click
+    Private Sub ButClose_Click(sender As Object, e As EventArgs) Handles ButClose.Click
         Me.Close()  'クリックボタンでメイン画面を閉じる
     End Sub
     Private Sub FormTop_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed

@@ -64,7 +64,7 @@ Public Class FrmDLG
     ''' Focusing the button on hover fires Leave on the field being edited, so results update before
     ''' the click.
     ''' </summary>
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButJob.MouseHover
+    Private Sub ButJob_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButJob.MouseHover
         ButJob.Focus()
     End Sub
 
@@ -118,7 +118,7 @@ Public Class FrmDLG
         Me.Close()
     End Sub
 
-    Private Sub TextsunpoSOo_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextSunpo.Leave
+    Private Sub TextSunpo_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextSunpo.Leave
         Dim okLG As Boolean
         Dim funpou As Single = culchk(Me.TextSunpo.Text, okLG)
         If okLG Then
@@ -139,7 +139,7 @@ Public Class FrmDLG
         End If
     End Sub
 
-    Private Sub TextSnobiL_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextSnobiL.Leave
+    Private Sub TextSnobiL_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextSnobiL.Leave
         Dim okLG As Boolean
         Dim funpou As Single = culchk(Me.TextSnobiL.Text, okLG)
         If Not okLG Then
@@ -148,7 +148,7 @@ Public Class FrmDLG
         End If
     End Sub
 
-    Private Sub TextSnobiR_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextSnobiR.Leave
+    Private Sub TextSnobiR_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextSnobiR.Leave
         Dim okLG As Boolean
         Dim funpou As Single = culchk(Me.TextSnobiR.Text, okLG)
         If Not okLG Then
@@ -157,7 +157,7 @@ Public Class FrmDLG
         End If
     End Sub
 
-    Private Sub TextOkusu_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextOkuSu.Leave
+    Private Sub TextOkuSu_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextOkuSu.Leave
         Dim okLG As Boolean
         Dim funpou As Single = culchk(Me.TextOkuSu.Text, okLG)
         If okLG Then

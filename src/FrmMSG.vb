@@ -7,7 +7,7 @@ Public Class FrmMSG
   ''' </summary>
   Friend looptime As Double
 
-  Private Sub FormMSG_Closed(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+  Private Sub FormMSG_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
     Dim starttime As Double
     starttime = DateAndTime.Timer
     Me.labmsg.ReadOnly = True
