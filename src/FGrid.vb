@@ -313,8 +313,6 @@ Public Class FGrid
         Dim guti As Integer = 0
         Dim j As Integer
         Dim k As Integer
-        Dim Avtl As Integer
-        Dim Agaku As Integer
 
         For j = 1 To nSu
             With onePP(j)
@@ -864,9 +862,6 @@ Public Class FGrid
 
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         Dim drawtyp As New DrawSetM
-        Dim sYy As Single
-        Dim tateSize As Single = 10
-        Dim StandardS As Single = defsGL.prtEy / (defsGL.prtEy - tateSize)
         Dim heimen As Integer = Math.Max(zentaiGL.sunpoYokoSize + zentaiGL.sunpoOkuSize, zentaiGL.sunpoTateSize + zentaiGL.sunpoOkuSize)
         Dim datL(500) As String
         ' Mono's printer places text in points but lines in hundredths of an inch; counting in points
@@ -979,7 +974,6 @@ Public Class FGrid
     ''' numb 12 and a count of 5 fill 12 to 17 and set datL(0) to "17".
     ''' </summary>
     Private Function subPrtDSet(ByVal datL() As String, ByVal datL2() As String, ByVal numb As Integer) As String()
-        Dim datL3(1000) As String
         Dim j As Integer
         Dim ss As Integer = CType(datL2(0), Integer)
         For j = numb To numb + ss
@@ -1021,7 +1015,6 @@ Public Class FGrid
 
         prtSdata = setPrtSG()
         str = prtSdata(0).Split(",")
-        Dim npr As Integer = str(0)
         zikuX = str(1)
         zikuY = str(2)
         myf = New Font(str(3), CInt(str(4)))
@@ -1071,7 +1064,6 @@ Public Class FGrid
 
     Private Sub PrtDraw(ByRef drawsetp As DrawSetM, ByRef prtPlot As pictSet, ByVal i As Integer)
         Dim Kazu As Integer = 0
-        Dim datL(500) As String
         ' The three selection passes run in this order, each taking the rectangles left by the one
         ' before.
         drawrectG = subSelect(mapGL, kihonSqG, LinkG, SelMenGL, Kazu, SelHorizGL, SelTateGL)
@@ -1272,10 +1264,7 @@ Public Class FGrid
     End Sub
 
     Private Sub subDrawStrsP(ByVal kukei() As Rectangle, ByRef drw As DrawSetM, ByRef PB1 As pictSet)
-        Dim osyorenP As New Pen(Color.Yellow, 1)
         Dim myfont As Font = New Font("MS UI Gothic", 10)
-        Dim toukeis(kukei.Length) As Rectangle
-        Dim sitarect As Rectangle
         Dim tygd As Point
         Dim j As Integer
 

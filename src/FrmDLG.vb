@@ -70,7 +70,6 @@ Public Class FrmDLG
 
     Private Sub Culcu()
         Dim flg(7) As Integer
-        Dim tfg(2) As Integer
         With defsGL
             tcsu = culchk(Me.TextCSu.Text, flg(1))
             tksu = culchk(Me.TextKSu.Text, flg(2))
@@ -141,7 +140,7 @@ Public Class FrmDLG
 
     Private Sub TextSnobiL_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextSnobiL.Leave
         Dim okLG As Boolean
-        Dim funpou As Single = culchk(Me.TextSnobiL.Text, okLG)
+        culchk(Me.TextSnobiL.Text, okLG)
         If Not okLG Then
             TextSnobiL.Text = "0"
             Exit Sub
@@ -150,7 +149,7 @@ Public Class FrmDLG
 
     Private Sub TextSnobiR_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextSnobiR.Leave
         Dim okLG As Boolean
-        Dim funpou As Single = culchk(Me.TextSnobiR.Text, okLG)
+        culchk(Me.TextSnobiR.Text, okLG)
         If Not okLG Then
             TextSnobiR.Text = "0"
             Exit Sub

@@ -183,7 +183,6 @@ Partial Public Class Frmdtl
 	        If (clickedd(h) = True) Then
 				ban = LinkG(h).menBango
 				Dim ban2 As Integer = LinkG(h).retuBango
-				Dim ban3 As Integer = LinkG(h).cellBango
 				If RadRetu.Checked Or RadHukuRetu.Checked Then
 					'-----------------列一括-------
 					subNobiSet(mapGL(ban).retu(ban2), CInt(ComBShi.Text), Cint(ComBSyu.Text))

@@ -342,7 +342,6 @@ Partial Public Class Frmdtl
         Dim retuB As Int32 = linkOn(selNum).retuBango
         Dim cellB As Int32 = linkOn(selNum).cellBango
         Dim tateyoko As Int32 = linkOn(selNum).tateyoko
-        Dim iden As String = mapOn(menB).retu(retuB).narabiIDA(cellB)
         Dim i As Int32
         ' Only the following layers with the same tateyoko are changed. Arrays are reference
         ' types, so these writes change the caller's map even though it is passed ByVal.
@@ -384,9 +383,7 @@ Partial Public Class Frmdtl
         Dim menB As Int32 = linkOn(selNum).menBango
         Dim menL As Int32 = mapOn.Length - 1
         Dim retuB As Int32 = linkOn(selNum).retuBango
-        Dim cellB As Int32 = linkOn(selNum).cellBango
         Dim tateyoko As Int32 = linkOn(selNum).tateyoko
-        Dim iden As String = mapOn(menB).retu(retuB).narabiIDA(cellB)
         Dim i As Int32
         For i = menB + 1 To menL
             If mapOn(i).tateyoko = tateyoko Then
@@ -408,8 +405,6 @@ Partial Public Class Frmdtl
                             ByVal linkOn() As linkMM, ByVal selNum As Int32) As mapM()
         Dim menB As Int32 = linkOn(selNum).menBango
         Dim menLTT As Int32 = mapOn(0).ichiToshiNum
-        Dim retuB As Int32 = linkOn(selNum).retuBango
-        Dim cellB As Int32 = linkOn(selNum).cellBango
         Dim r As Int32
 
         If menB Mod 2 = 0 Then menB = menB - 1
@@ -449,8 +444,6 @@ Partial Public Class Frmdtl
                              ByVal selNum As Int32, ByVal kekka As Int32, ByRef Zentaii As zentaiM,
                              ByRef mapNew() As mapM)
         Dim menB As Int32 = linkOn(selNum).menBango
-        Dim retuB As Int32 = linkOn(selNum).retuBango
-        Dim cellB As Int32 = linkOn(selNum).cellBango
         Dim pnA As Int32 = 0
         Dim pnANew As Int32 = 1
         ReDim mapNew(mapOn.Length + 1)
@@ -468,7 +461,6 @@ Partial Public Class Frmdtl
         mapsCopy(MapK, mapOn(menB))
         mapsCopy(MapK2, mapOn(menB + 1))
 #End Region
-        Dim tateTmp As Integer = mapOn(menB).tateyoko
         ' Goes by the count kept in mapOn(0).ichiToshiNum, not by the array length, so that header
         ' must match the real number of layers.
         For pnA = 1 To mapOn(0).ichiToshiNum
@@ -511,8 +503,6 @@ Partial Public Class Frmdtl
                             ByVal selNum As Int32, ByVal kekka As Int32,
                             ByRef zentaii As zentaiM, ByRef mapnew() As mapM)
         Dim menB As Int32 = linkOn(selNum).menBango
-        Dim retuB As Int32 = linkOn(selNum).retuBango
-        Dim cellB As Int32 = linkOn(selNum).cellBango
         Dim snum As Int32 = 0
         Dim mapNumNow As Int32 = 1
         ' The new array has two fewer slots than mapOn because one pair is removed. Index 0 stays
@@ -520,7 +510,6 @@ Partial Public Class Frmdtl
         ReDim mapnew(mapOn.Length - 3)
         If menB Mod 2 = 0 Then menB = menB - 1
         '
-        Dim tateTmp As Integer = mapOn(menB).tateyoko
         Dim menLLL As Int32 = mapOn(0).ichiToshiNum
         For snum = 1 To menLLL
             mapsCopy(mapnew(mapNumNow), mapOn(snum))

@@ -144,7 +144,7 @@ Partial Public Class Frmdtl
         If selectNumG = 0 Then Exit Sub
         Dim backRetu As retuM
 
-        Dim jx, M, N, Y, kariN As Integer
+        Dim jx, M, N, Y As Integer
 
         For jx = 0 To LinkG.Length - 1
             If clickedd(jx) = True Then
@@ -245,7 +245,7 @@ Partial Public Class Frmdtl
         ' Half flip works only in the single-piece or multiple-piece modes. Any other mode shows a
         ' message and leaves the selection as it is.
         If Rad1hon.Checked = True Or RadHukuHon.Checked = True Then
-            Dim M, N, K, kazu, Y As Integer
+            Dim M, N, kazu, Y As Integer
 
             For kazu = 0 To LinkG.Length - 1 'linksu - 1
                 If clickedd(kazu) = True Then

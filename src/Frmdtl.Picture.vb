@@ -99,8 +99,6 @@ Partial Public Class Frmdtl
 
             Dim DrawMKP(3) As Rectangle
             Dim port(3) As point4
-            Dim paddingX As Integer = mapGL(0).ichiTateNum * 30
-            Dim paddingY As Integer = mapGL(0).ichiYokoNum * 30
 
             ' DrawMKP has four slots, so DrawMK must not hold more than four markers. The size is
             ' doubled and then scaled.
@@ -305,8 +303,6 @@ Partial Public Class Frmdtl
 
                 Dim clickRect As Rectangle
                 Dim i As Integer = 0
-                Dim strin As String = ""
-                Dim myPens As Pen = New Pen(Color.Magenta, 2)                              ' 色、太さ２ピクセルのペンを作成する
                 Dim ii As Integer = 0
                 Dim hanteiA, hanteiU, hanteiB As Boolean
                 hanteiA = False
@@ -483,9 +479,6 @@ Partial Public Class Frmdtl
     End Sub
 
     Private Sub ViewtextBox(ByVal LIK As linkMM)
-        Dim dansublock As Integer = 0
-        ' Choose is 1-based: 1 gives "縦列", 2 gives "横列", and any other value gives Nothing.
-        Dim retuMei As String = Choose(LIK.tateyoko, "縦列", "横列")
         MretuG = Module2.MapMoji(LIK)
         Dim wk As String = ""
 

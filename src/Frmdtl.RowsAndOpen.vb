@@ -13,14 +13,12 @@ Partial Public Class Frmdtl
         Dim i As Integer
         Dim j As Integer
         Dim k As Integer
-        Dim l As Integer
         Dim subi As Integer
         Dim subj As Integer
         Dim retu As Integer
 
         retu = linkOn(selNum).menBango
         Dim retuU As Integer = linkOn(selNum).retuBango
-        Dim narabU As Integer = linkOn(selNum).cellBango
         Dim tateyokoU As Integer = linkOn(selNum).tateyoko
 
         Dim n As Integer = 0
@@ -139,14 +137,12 @@ Partial Public Class Frmdtl
         Dim i As Integer
         Dim j As Integer
         Dim k As Integer
-        Dim l As Integer
         Dim subi As Integer
         Dim subj As Integer
         Dim retu As Integer
 
         retu = linkOn(selNum).menBango
         Dim retuU As Integer = linkOn(selNum).retuBango
-        Dim narabU As Integer = linkOn(selNum).cellBango
         Dim tateyokoU As Integer = linkOn(selNum).tateyoko
 
         Dim n As Integer = 0
@@ -387,19 +383,13 @@ Partial Public Class Frmdtl
     ''' </summary>
     Private Function subOpenFile(ByRef mapO() As mapM) As Integer
 
-        Dim returnTmp As mapM
-        Dim nowDir As String
-        Dim OriginDirectory As String
-        Dim afterReadFile As String
         Dim oneLine As String
         Dim oneLineB() As String
         Dim nFFF As String
 
         Dim judg As String
-        Dim judgAdd As String
         Dim mapNo As Integer
         Dim toshiNo As Integer
-        Dim narasu As Integer
 
         With Me.OpenDlog1
             .FileName = fNameGL
