@@ -400,6 +400,11 @@ Partial Public Class Frmdtl
 	Friend Sub MenZogen()
 		If defsGL.jobOK = False Then Exit Sub
 		If selectNumG = 0 Then Exit Sub
+		' The front face, the last one, has no partner, so like the end rows it is refused.
+		If LinkG(selectNumG).menBango = zentaiGL.sizeMenSu Then
+			subDelay(1.0F, 2, "端部は増減できません")
+			Exit Sub
+		End If
 		'-----------------------------------------------------
 		Dim re2 As DialogResult = CType(subKikuZogen("面・奥行きの増/減です。"), DialogResult)
 		Select Case re2
@@ -426,7 +431,8 @@ Partial Public Class Frmdtl
 				End If
 			End If
 		Next
-        ViewtextBox(LinkG(selectNumG))
+        ' A removal takes away the pair that holds the selected cell, so only an addition shows it.
+        If re2 = DialogResult.Yes Then ViewtextBox(LinkG(selectNumG))
         LinkCLR()
         subGrpDraw()  'ー
 		chgSyukei(mapGL)

@@ -325,17 +325,27 @@ Public Class EditorTests
                      Click(ed, Link(1, 1, 1, 1))
                      Answer("増やす")
                      ed.ButMenIns.PerformClick()
+                     Answer("キャンセル")
+                     ed.ButMenIns.PerformClick()
                      Assert.Equal(7, mapGL(0).ichiToshiNum)
                      Assert.Equal({530.0F, 625, 120}, sizes())
+                     ' Removing takes away the pair of the selected cell, here of the horizontal face 6.
+                     ed.Butmae.PerformClick()
+                     ed.Butmae.PerformClick()
+                     Click(ed, Link(1, 6, 3, 3))
                      Answer("減らす")
-                     ed.ButMenIns.PerformClick()
-                     Answer("キャンセル")
                      ed.ButMenIns.PerformClick()
                      Assert.Equal(5, mapGL(0).ichiToshiNum)
                      Assert.Equal({530.0F, 625, 80}, sizes())
 
-                     ' The end rows, the first and the last, are refused before the question.
+                     ' The front face, the last one, and the end rows, the first and the last, are
+                     ' refused before the question.
                      Answer("キャンセル")
+                     Click(ed, Link(1, 5, 3, 3))
+                     ed.ButMenIns.PerformClick()
+                     Assert.Equal(1, Unanswered)
+                     ed.ButOku.PerformClick()
+                     ed.ButOku.PerformClick()
                      For Each r In {1, 4}
                          Click(ed, Link(1, 1, r, 1))
                          ed.ButRetuIns.PerformClick()
